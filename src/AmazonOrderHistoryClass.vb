@@ -180,6 +180,7 @@ Public Class AmazonItemDetailClass
 End Class
 
 Public Class AmazonOrderClass
+    Inherits AmazonURLClass
     Public Const TestURL As String = "TestHistoryHTML2.htm"
     Public Const TestURL2 As String = "TestAllHistoryHTML.htm"
     Public ItemList As New List(Of AmazonItemDetailClass)

@@ -198,6 +198,10 @@ Public Class SettingsClass
             StoreImagesFolderExist = False
             msgBody += "CoverImage" & "フォルダが存在しません" & vbNewLine
         End If
+        If ObjFsObj.FileExists(FilePath.UserDataCSVPath) = False Then
+            UserDataCSVExist = False
+            msgBody += "UserData.csv" & "が存在しません" & vbNewLine
+        End If
 
         'ファイルパスに問題がある場合
         If ((BookShelfCSVExist = False) Or (StoreImagesFolderExist = False) Or _
@@ -215,6 +219,10 @@ Public Class SettingsClass
                                                              System.Text.Encoding.GetEncoding("Shift-JIS"))
                 strStreamW.Close()
 
+            End If
+
+            If UserDataCSVExist = False Then
+                System.IO.File.Create(FilePath.UserDataCSVPath).Close()
             End If
 
             'フォルダを生成

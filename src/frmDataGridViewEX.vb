@@ -15,15 +15,15 @@ Public Class frmDataGridViewEX
         Dim colLink As New DataGridViewLinkColumn()
         colLink.Name = "ColumnTitle"
         colLink.HeaderText = "タイトル"
-        colLink.LinkBehavior = LinkBehavior.HoverUnderline
-        colLink.LinkColor = Color.Black
-        colLink.ActiveLinkColor = Color.Black
-        colLink.TrackVisitedState = False
 
 
         Columns.Add("ColumnSerialNumber", "通し番号")
         Columns.Add("ColumnISBNCode", "ISBNコード")
         Columns.Add(colLink)
+        colLink.LinkBehavior = LinkBehavior.HoverUnderline
+        colLink.LinkColor = Color.Black
+        colLink.ActiveLinkColor = Color.Black
+        colLink.TrackVisitedState = False
         Columns.Add("ColumnTitleKana", "タイトルカナ")
         Columns.Add("ColumnPrice", "価格")
         Columns.Add("ColumnAuthor", "著者")

@@ -1,0 +1,85 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
+        Me.msMainMenue = New System.Windows.Forms.MenuStrip
+        Me.tsmiAddBooks = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiConfig = New System.Windows.Forms.ToolStripMenuItem
+        Me.dgveBookShelf = New frmDataGridViewEX
+        Me.tsBottomMenue = New System.Windows.Forms.StatusStrip
+        Me.tslStatus = New System.Windows.Forms.ToolStripStatusLabel
+        Me.NotifyIcon = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.CheckBackupTimeTimer = New System.Windows.Forms.Timer(Me.components)
+        CType(Me.dgveBookShelf, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'msMainMenue
+        '
+        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiConfig})
+        Me.msMainMenue.Name = "msMainMenue"
+        Me.tsmiAddBooks.Name = "tsmiAddBooks"
+        Me.tsmiAddBooks.Text = "書籍の追加"
+        Me.tsmiConfig.Name = "tsmiConfig"
+        Me.tsmiConfig.Text = "設定"
+        '
+        'dgveBookShelf
+        '
+        Me.dgveBookShelf.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgveBookShelf.Name = "dgveBookShelf"
+        Me.dgveBookShelf.ReadOnly = True
+        Me.dgveBookShelf.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'tsBottomMenue
+        '
+        Me.tsBottomMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tslStatus})
+        Me.tsBottomMenue.Name = "tsBottomMenue"
+        Me.tslStatus.Name = "tslStatus"
+        '
+        'NotifyIcon
+        '
+        Me.NotifyIcon.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.NotifyIcon.Text = "BookShelf"
+        '
+        'frmMain
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(800, 600)
+        Me.Controls.Add(Me.dgveBookShelf)
+        Me.Controls.Add(Me.tsBottomMenue)
+        Me.Controls.Add(Me.msMainMenue)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MainMenuStrip = Me.msMainMenue
+        Me.Name = "frmMain"
+        Me.Text = "BookShelf"
+        CType(Me.dgveBookShelf, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents msMainMenue As System.Windows.Forms.MenuStrip
+    Friend WithEvents tsmiAddBooks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiConfig As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgveBookShelf As frmDataGridViewEX
+    Friend WithEvents tsBottomMenue As System.Windows.Forms.StatusStrip
+    Friend WithEvents tslStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NotifyIcon As System.Windows.Forms.NotifyIcon
+    Friend WithEvents CheckBackupTimeTimer As System.Windows.Forms.Timer
+End Class
