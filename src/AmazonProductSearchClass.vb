@@ -5,7 +5,6 @@ Imports System.Xml.Linq
 Public Class AmazonProductSearchClass
     Implements IRequest
 
-    Private Const AwsDomains As String = "webservices.amazon.co.jp"
     Private Const AccessKeyID As String = "YOUR_ACCESS_KEY_ID"
     Private Const AssociateTag As String = "YOUR_ASSOCIATE_TAG"
     Private Const SecretAccessKey As String = "YOUR_SECRET_ACCESS_KEY"
@@ -75,9 +74,10 @@ Public Class AmazonProductSearchClass
 
         ' Method, host, path and query are joined with LF. The host and path must match the final
         ' URL exactly, or the signature is rejected.
+        Dim APIURL As New Uri(SystemConfig.strAmazonAPIURL)
         Dim StringToSign As String = "GET" & vbLf + _
-                                    AwsDomains & vbLf + _
-                                    "/onca/xml" & vbLf + _
+                                    APIURL.Authority & vbLf + _
+                                    APIURL.AbsolutePath & vbLf + _
                                     buf.ToString
 
         Dim messageBuff As Byte() = System.Text.Encoding.UTF8.GetBytes(StringToSign)
@@ -89,7 +89,7 @@ Public Class AmazonProductSearchClass
         ' query.
         Dim signatureSafe = EncodeRFC3986(signature64)
 
-        DestinatedURL = "https://webservices.amazon.co.jp/onca/xml?" & _
+        DestinatedURL = SystemConfig.strAmazonAPIURL & "?" & _
                        buf.ToString & _
                        "&Signature=" & signatureSafe
     End Sub

@@ -9,9 +9,9 @@ Public Class RakutenBooksSearchClass
     Public Const AffiliateID As String = "YOUR_RAKUTEN_AFFILIATE_ID"
 
     ''' <summary>
-    ''' Base endpoint; the query string is appended to it in GetProductDetails.
+    ''' Base endpoint from the settings; the query string is appended to it in GetProductDetails.
     ''' </summary>
-    Public Property DestinatedURL As String = "http://api.rakuten.co.jp/rws/3.0/rest?" Implements IRequest.DestinatedURL
+    Public Property DestinatedURL As String = SystemConfig.strRakutenAPIURL Implements IRequest.DestinatedURL
     Public Property ProductDetails As BookClass = New BookClass(0) Implements IRequest.ProductDetails
     Public Property ProductDetailsSet As BookShelfClass = New BookShelfClass Implements IRequest.ProductDetailsSet
     Public Property Result As Enum_REQUEST_RESULT = Nothing Implements IRequest.Result

@@ -24,6 +24,10 @@ Public Class SettingsClass
     'ファイルパス
     Public FilePath As New ExternalFilePath
 
+    'Webサービスのアドレス
+    Public strRakutenAPIURL As String
+    Public strAmazonAPIURL As String
+
     '表示列設定
     Public IsVisibleSerialNumber As Boolean
     Public IsVisibleISBNCode As Boolean
@@ -65,6 +69,10 @@ Public Class SettingsClass
         IsAllowDuplicateRegister = False
         intCheckNewReleaseInterval = 120
         intBackupInterval = 0
+
+        'Webサービスのアドレス
+        strRakutenAPIURL = "http://api.rakuten.co.jp/rws/3.0/rest?"
+        strAmazonAPIURL = "https://webservices.amazon.co.jp/onca/xml"
 
         'ファイルパス
         FilePath.BookShelfCSVPath = "BookShelf.csv"
@@ -153,6 +161,10 @@ Public Class SettingsClass
         IsAllowDuplicateRegister = NewSetting.IsAllowDuplicateRegister
         intCheckNewReleaseInterval = NewSetting.intCheckNewReleaseInterval
         intBackupInterval = NewSetting.intBackupInterval
+
+        'Webサービスのアドレス
+        strRakutenAPIURL = NewSetting.strRakutenAPIURL
+        strAmazonAPIURL = NewSetting.strAmazonAPIURL
 
         'ファイルパス
         FilePath.BookShelfCSVPath = NewSetting.FilePath.BookShelfCSVPath

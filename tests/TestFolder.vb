@@ -33,6 +33,19 @@ Public Class TestFolder
         Return New BookShelfClass().ConvertBookClassToCSVLine(b)
     End Function
 
+    Private Shared Server As StandInServer
+    Public Const StandInSite As String = "http://127.0.0.1:18089"
+
+    ''' <summary>Starts the stand-in server once and points the settings at it.</summary>
+    Public Shared Sub UseStandIn()
+        If Server Is Nothing Then
+            Server = New StandInServer(18089)
+            Server.Start()
+        End If
+        SystemConfig.strRakutenAPIURL = StandInSite & "/rws/3.0/rest?"
+        SystemConfig.strAmazonAPIURL = StandInSite & "/onca/xml"
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.SetCurrentDirectory(_Previous)
         Directory.Delete(Path, True)
