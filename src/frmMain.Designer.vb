@@ -22,6 +22,8 @@ Partial Public Class frmMain
         Me.msMainMenue = New System.Windows.Forms.MenuStrip
         Me.tsmiAddBooks = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiConfig = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiRentBooks = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiConfigUsers = New System.Windows.Forms.ToolStripMenuItem
         Me.dgveBookShelf = New frmDataGridViewEX
         Me.tsBottomMenue = New System.Windows.Forms.StatusStrip
         Me.tslStatus = New System.Windows.Forms.ToolStripStatusLabel
@@ -32,12 +34,16 @@ Partial Public Class frmMain
         '
         'msMainMenue
         '
-        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiConfig})
+        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiRentBooks, Me.tsmiConfig, Me.tsmiConfigUsers})
         Me.msMainMenue.Name = "msMainMenue"
         Me.tsmiAddBooks.Name = "tsmiAddBooks"
         Me.tsmiAddBooks.Text = "書籍の追加"
         Me.tsmiConfig.Name = "tsmiConfig"
         Me.tsmiConfig.Text = "設定"
+        Me.tsmiRentBooks.Name = "tsmiRentBooks"
+        Me.tsmiRentBooks.Text = "貸出"
+        Me.tsmiConfigUsers.Name = "tsmiConfigUsers"
+        Me.tsmiConfigUsers.Text = "ユーザー設定"
         '
         'dgveBookShelf
         '
@@ -77,6 +83,8 @@ Partial Public Class frmMain
     Friend WithEvents msMainMenue As System.Windows.Forms.MenuStrip
     Friend WithEvents tsmiAddBooks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiConfig As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiRentBooks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiConfigUsers As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents dgveBookShelf As frmDataGridViewEX
     Friend WithEvents tsBottomMenue As System.Windows.Forms.StatusStrip
     Friend WithEvents tslStatus As System.Windows.Forms.ToolStripStatusLabel

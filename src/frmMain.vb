@@ -28,6 +28,14 @@ Public Class frmMain
         frmAddBooks.ShowDialog()
     End Sub
 
+    Private Sub tsmiRentBooks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiRentBooks.Click
+        frmRentBooks.ShowDialog()
+    End Sub
+
+    Private Sub tsmiConfigUsers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiConfigUsers.Click
+        frmConfigUsers.ShowDialog()
+    End Sub
+
     Private Sub tsmiConfig_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiConfig.Click
         frmConfig.Show()
     End Sub
