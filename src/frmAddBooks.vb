@@ -129,6 +129,7 @@ Public Class frmAddBooks
 
         frmMain.dgveBookShelf.Rows.Clear()
         BookShelf.RegisterDGV(frmMain.dgveBookShelf)
+        frmMain.ShowTree()
     End Sub
 
     Private Sub AddBooks_ptbCoverImage_Click(sender As Object, e As EventArgs) Handles AddBooks_ptbCoverImage.Click
@@ -154,6 +155,7 @@ Public Class frmAddBooks
 
         frmMain.dgveBookShelf.Rows.Clear()
         BookShelf.RegisterDGV(frmMain.dgveBookShelf)
+        frmMain.ShowTree()
 
         frmMain.tsBottomMenue.Items(frmMain.tslStatus.Name).Text = "書籍数：" & BookShelf.BookSet.Count.ToString & "冊  総価格:" & BookShelf.TheLumpSum.ToString("C")
     End Sub

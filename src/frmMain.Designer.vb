@@ -24,6 +24,12 @@ Partial Public Class frmMain
         Me.tsmiConfig = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiRentBooks = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiConfigUsers = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiConfigSeries = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiView = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiViewSeries = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiViewAuthor = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiViewPublisher = New System.Windows.Forms.ToolStripMenuItem
+        Me.tvBookShelf = New frmTreeViewEX
         Me.dgveBookShelf = New frmDataGridViewEX
         Me.tsBottomMenue = New System.Windows.Forms.StatusStrip
         Me.tslStatus = New System.Windows.Forms.ToolStripStatusLabel
@@ -34,7 +40,7 @@ Partial Public Class frmMain
         '
         'msMainMenue
         '
-        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiRentBooks, Me.tsmiConfig, Me.tsmiConfigUsers})
+        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiRentBooks, Me.tsmiView, Me.tsmiConfig, Me.tsmiConfigUsers, Me.tsmiConfigSeries})
         Me.msMainMenue.Name = "msMainMenue"
         Me.tsmiAddBooks.Name = "tsmiAddBooks"
         Me.tsmiAddBooks.Text = "書籍の追加"
@@ -44,6 +50,23 @@ Partial Public Class frmMain
         Me.tsmiRentBooks.Text = "貸出"
         Me.tsmiConfigUsers.Name = "tsmiConfigUsers"
         Me.tsmiConfigUsers.Text = "ユーザー設定"
+        Me.tsmiConfigSeries.Name = "tsmiConfigSeries"
+        Me.tsmiConfigSeries.Text = "シリーズ設定"
+        Me.tsmiView.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiViewSeries, Me.tsmiViewAuthor, Me.tsmiViewPublisher})
+        Me.tsmiView.Name = "tsmiView"
+        Me.tsmiView.Text = "表示"
+        Me.tsmiViewSeries.Name = "tsmiViewSeries"
+        Me.tsmiViewSeries.Text = "シリーズ"
+        Me.tsmiViewAuthor.Name = "tsmiViewAuthor"
+        Me.tsmiViewAuthor.Text = "著者"
+        Me.tsmiViewPublisher.Name = "tsmiViewPublisher"
+        Me.tsmiViewPublisher.Text = "出版社"
+        '
+        'tvBookShelf
+        '
+        Me.tvBookShelf.Dock = System.Windows.Forms.DockStyle.Left
+        Me.tvBookShelf.Name = "tvBookShelf"
+        Me.tvBookShelf.Width = 220
         '
         'dgveBookShelf
         '
@@ -69,6 +92,7 @@ Partial Public Class frmMain
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(800, 600)
         Me.Controls.Add(Me.dgveBookShelf)
+        Me.Controls.Add(Me.tvBookShelf)
         Me.Controls.Add(Me.tsBottomMenue)
         Me.Controls.Add(Me.msMainMenue)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -85,6 +109,12 @@ Partial Public Class frmMain
     Friend WithEvents tsmiConfig As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiRentBooks As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiConfigUsers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiConfigSeries As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiViewSeries As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiViewAuthor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiViewPublisher As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tvBookShelf As frmTreeViewEX
     Friend WithEvents dgveBookShelf As frmDataGridViewEX
     Friend WithEvents tsBottomMenue As System.Windows.Forms.StatusStrip
     Friend WithEvents tslStatus As System.Windows.Forms.ToolStripStatusLabel

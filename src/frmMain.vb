@@ -3,6 +3,9 @@
 ''' </summary>
 Public Class frmMain
 
+    ''' <summary>How the tree groups the books.</summary>
+    Private TreeElement As Enum_ElementOfBook = Enum_ElementOfBook.Series
+
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SystemConfig = New SettingsClass
         SystemConfig.LoadSetiings()
@@ -15,6 +18,7 @@ Public Class frmMain
         dgveBookShelf.ApplyColumnsSettings(SystemConfig)
         BookShelf.RegisterDGV(dgveBookShelf)
         ShowStatus()
+        ShowTree()
 
         NotifyIcon.Visible = SystemConfig.IsDisplayNotifyIcon
     End Sub
@@ -22,6 +26,23 @@ Public Class frmMain
     ''' <summary>Writes the number of books and their summed price to the status line.</summary>
     Public Sub ShowStatus()
         tsBottomMenue.Items(tslStatus.Name).Text = "書籍数：" & BookShelf.BookSet.Count.ToString & "冊  総価格:" & BookShelf.TheLumpSum.ToString("C")
+    End Sub
+
+    ''' <summary>Fills the tree again from the shelf.</summary>
+    Public Sub ShowTree()
+        tvBookShelf.Nodes.Clear()
+        BookShelf.RegisterTreeView(tvBookShelf, TreeElement)
+    End Sub
+
+    Private Sub tsmiView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiViewSeries.Click, tsmiViewAuthor.Click, tsmiViewPublisher.Click
+        If sender Is tsmiViewSeries Then TreeElement = Enum_ElementOfBook.Series
+        If sender Is tsmiViewAuthor Then TreeElement = Enum_ElementOfBook.Author
+        If sender Is tsmiViewPublisher Then TreeElement = Enum_ElementOfBook.Publisher
+        ShowTree()
+    End Sub
+
+    Private Sub tsmiConfigSeries_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiConfigSeries.Click
+        frmConfigSeries.Show()
     End Sub
 
     Private Sub tsmiAddBooks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiAddBooks.Click

@@ -23,6 +23,7 @@ Public Class TestFolder
         BookShelf = New BookShelfClass
         BookShelf.LoadBooksData()
         UserData = New UserDatasClass(SystemConfig.FilePath.UserDataCSVPath)
+        SeriesSet = Nothing
     End Sub
 
     ''' <summary>A book line as ConvertBookClassToCSVLine writes it.</summary>
