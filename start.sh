@@ -11,7 +11,8 @@ server=$!
 trap 'kill $server 2>/dev/null' EXIT
 if [ -f settings.xml ]; then
     sed -i -e "s#<strRakutenAPIURL>[^<]*<#<strRakutenAPIURL>$site/rws/3.0/rest?<#" \
-           -e "s#<strAmazonAPIURL>[^<]*<#<strAmazonAPIURL>$site/onca/xml<#" settings.xml
+           -e "s#<strAmazonAPIURL>[^<]*<#<strAmazonAPIURL>$site/onca/xml<#" \
+           -e "s#<strAmazonURL>[^<]*<#<strAmazonURL>$site<#" settings.xml
 else
     echo "First start in this folder: settings.xml is made with the services' real addresses;" \
          "start again to point them at the stand-in server." >&2

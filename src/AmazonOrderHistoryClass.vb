@@ -1,10 +1,13 @@
 Imports System.Net
 Imports NTidy
 
+''' <summary>
+''' The shop's addresses, made from its address in the settings when the class is first used.
+''' </summary>
 Public Class AmazonURLClass
-    Public Shared DefaultCertificationURL As String = "https://www.amazon.co.jp/gp/sign-in.html"
-    Public Shared DefaultOrderHistoryURL As String = "https://www.amazon.co.jp/gp/css/order-history?"
-    Public Shared DefaultOrderDetailsURL As String = "https://www.amazon.co.jp/gp/css/summary/edit.html?"
+    Public Shared DefaultCertificationURL As String = SystemConfig.strAmazonURL & "/gp/sign-in.html"
+    Public Shared DefaultOrderHistoryURL As String = SystemConfig.strAmazonURL & "/gp/css/order-history?"
+    Public Shared DefaultOrderDetailsURL As String = SystemConfig.strAmazonURL & "/gp/css/summary/edit.html?"
 
 End Class
 
@@ -13,7 +16,7 @@ Public Class AmazonOrderHistoryURLClass
 
     Private _Doc As New TidyDocument
     Private _DocStatus As New TidyStatus
-    Private wc As New WebClient
+    Private wc As New WebClient With {.Encoding = System.Text.Encoding.GetEncoding("Shift-JIS")}
     Private _CurrentPage As Integer
     Private _MaxPage As Integer
     ''' <summary>
@@ -135,7 +138,7 @@ Public Class AmazonOrderDetailsURLClass
 
     Public Doc As New TidyDocument
     Public DocStatus As TidyStatus
-    Private wc As New WebClient
+    Private wc As New WebClient With {.Encoding = System.Text.Encoding.GetEncoding("Shift-JIS")}
 
     Private _OrderID As String
 
@@ -188,7 +191,7 @@ Public Class AmazonOrderClass
     Private ItemPrice As New List(Of Integer)
     Private OrderDate As New List(Of Date)
     Private OrderID As New List(Of String)
-    Private wc As New WebClient
+    Private wc As New WebClient With {.Encoding = System.Text.Encoding.GetEncoding("Shift-JIS")}
 
     ''' <summary>
     ''' Keys are orderFilter values. A Hashtable does not keep insertion order, so the spans are
@@ -257,16 +260,18 @@ Public Class AmazonOrderClass
         GetOrderIDs()
         'まず、すべてのオーダーID、商品名、値段、日付をとる。
         For Each OD As AmazonOrderDetailsURLClass In OrderDetailsURLList
+            ' Each order's names and prices are read afresh and paired with that order's date and
+            ' ID. Only the name and price counts are compared, and a mismatch adds nothing for that
+            ' order.
+            ItemName.Clear() : ItemPrice.Clear()
             GetProductDetails(OD.Doc.Body)
-            ' Names, prices, dates and IDs are paired by index. Only the name and price counts are
-            ' compared, and a mismatch adds nothing for that order.
             If ItemPrice.Count = ItemName.Count Then
                 For i As Integer = 0 To (ItemName.Count - 1)
                     Dim Tmp As New AmazonItemDetailClass
                     Tmp.Name = ItemName.Item(i)
                     Tmp.Price = ItemPrice.Item(i)
-                    Tmp.OrderDate = OrderDate.Item(i)
-                    Tmp.OrderID = OrderID.Item(i)
+                    Tmp.OrderDate = OrderDate.Item(OrderDetailsURLList.IndexOf(OD))
+                    Tmp.OrderID = OrderID.Item(OrderDetailsURLList.IndexOf(OD))
                     ItemList.Add(Tmp)
                 Next
             Else

@@ -27,6 +27,7 @@ Public Class SettingsClass
     'Webサービスのアドレス
     Public strRakutenAPIURL As String
     Public strAmazonAPIURL As String
+    Public strAmazonURL As String
 
     '表示列設定
     Public IsVisibleSerialNumber As Boolean
@@ -73,6 +74,7 @@ Public Class SettingsClass
         'Webサービスのアドレス
         strRakutenAPIURL = "http://api.rakuten.co.jp/rws/3.0/rest?"
         strAmazonAPIURL = "https://webservices.amazon.co.jp/onca/xml"
+        strAmazonURL = "https://www.amazon.co.jp"
 
         'ファイルパス
         FilePath.BookShelfCSVPath = "BookShelf.csv"
@@ -165,6 +167,7 @@ Public Class SettingsClass
         'Webサービスのアドレス
         strRakutenAPIURL = NewSetting.strRakutenAPIURL
         strAmazonAPIURL = NewSetting.strAmazonAPIURL
+        strAmazonURL = NewSetting.strAmazonURL
 
         'ファイルパス
         FilePath.BookShelfCSVPath = NewSetting.FilePath.BookShelfCSVPath

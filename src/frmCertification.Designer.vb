@@ -34,7 +34,7 @@ Partial Class frmCertification
         Me.wbBrawser.ScriptErrorsSuppressed = True
         Me.wbBrawser.Size = New System.Drawing.Size(481, 389)
         Me.wbBrawser.TabIndex = 0
-        Me.wbBrawser.Url = New System.Uri("https://www.amazon.co.jp/gp/sign-in.html", System.UriKind.Absolute)
+        Me.wbBrawser.Url = New System.Uri(AmazonURLClass.DefaultCertificationURL, System.UriKind.Absolute)
         '
         'frmCertification
         '

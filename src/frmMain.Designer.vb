@@ -30,6 +30,7 @@ Partial Public Class frmMain
         Me.tsmiViewAuthor = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiViewPublisher = New System.Windows.Forms.ToolStripMenuItem
         Me.tvBookShelf = New frmTreeViewEX
+        Me.tsmiAmazonOrder = New System.Windows.Forms.ToolStripMenuItem
         Me.dgveBookShelf = New frmDataGridViewEX
         Me.tsBottomMenue = New System.Windows.Forms.StatusStrip
         Me.tslStatus = New System.Windows.Forms.ToolStripStatusLabel
@@ -40,7 +41,7 @@ Partial Public Class frmMain
         '
         'msMainMenue
         '
-        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiRentBooks, Me.tsmiView, Me.tsmiConfig, Me.tsmiConfigUsers, Me.tsmiConfigSeries})
+        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiRentBooks, Me.tsmiView, Me.tsmiConfig, Me.tsmiConfigUsers, Me.tsmiConfigSeries, Me.tsmiAmazonOrder})
         Me.msMainMenue.Name = "msMainMenue"
         Me.tsmiAddBooks.Name = "tsmiAddBooks"
         Me.tsmiAddBooks.Text = "書籍の追加"
@@ -52,6 +53,8 @@ Partial Public Class frmMain
         Me.tsmiConfigUsers.Text = "ユーザー設定"
         Me.tsmiConfigSeries.Name = "tsmiConfigSeries"
         Me.tsmiConfigSeries.Text = "シリーズ設定"
+        Me.tsmiAmazonOrder.Name = "tsmiAmazonOrder"
+        Me.tsmiAmazonOrder.Text = "Amazon注文履歴"
         Me.tsmiView.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiViewSeries, Me.tsmiViewAuthor, Me.tsmiViewPublisher})
         Me.tsmiView.Name = "tsmiView"
         Me.tsmiView.Text = "表示"
@@ -115,6 +118,7 @@ Partial Public Class frmMain
     Friend WithEvents tsmiViewAuthor As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiViewPublisher As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tvBookShelf As frmTreeViewEX
+    Friend WithEvents tsmiAmazonOrder As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents dgveBookShelf As frmDataGridViewEX
     Friend WithEvents tsBottomMenue As System.Windows.Forms.StatusStrip
     Friend WithEvents tslStatus As System.Windows.Forms.ToolStripStatusLabel

@@ -45,6 +45,18 @@ Public Class frmMain
         frmConfigSeries.Show()
     End Sub
 
+    ''' <summary>Reads the items bought from the shop's order history and lists them, oldest first.</summary>
+    Private Sub tsmiAmazonOrder_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiAmazonOrder.Click
+        Dim Order As New AmazonOrderClass
+        Order.GetOrder()
+        Order.SortItemList()
+        Dim sb As New System.Text.StringBuilder
+        For Each Item As AmazonItemDetailClass In Order.ItemList
+            sb.AppendLine(Item.OrderDate.ToShortDateString & "  " & Item.OrderID & "  " & Item.Name & "  " & Item.Price.ToString("C"))
+        Next
+        MsgBox(sb.ToString)
+    End Sub
+
     Private Sub tsmiAddBooks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiAddBooks.Click
         frmAddBooks.ShowDialog()
     End Sub

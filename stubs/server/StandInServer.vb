@@ -1,6 +1,7 @@
 ' Stand-in for the two catalogue services the program asks (Rakuten Books' BooksBookSearch and
-' Amazon's ItemLookup), serving on 127.0.0.1 what the program reads of them, looked up in books.csv
-' beside this program. Usage: StandInServer.exe [port] (8089 when none is given).
+' Amazon's ItemLookup) and for the online shop's sign-in, order-history and order-details pages,
+' serving on 127.0.0.1 what the program reads of them, made from books.csv and orders.csv beside
+' this program. Usage: StandInServer.exe [port] (8089 when none is given).
 Imports System.Net
 
 Public Class StandInServer
@@ -9,6 +10,8 @@ Public Class StandInServer
 
     Private ReadOnly Listener As New HttpListener
     Private ReadOnly Books As New Dictionary(Of String, String())
+    Private ReadOnly Orders As New List(Of String())
+    Private Const OrdersPerPage As Integer = 7
 
     Public Shared Sub Main(ByVal Args As String())
         Dim Port As Integer = If(Args.Length > 0, CInt(Args(0)), 8089)
@@ -22,6 +25,11 @@ Public Class StandInServer
         For Each Line As String In File.ReadAllLines(Path.Combine(Folder, "books.csv"))
             If Not Line.StartsWith("#") AndAlso Line.Contains(",") Then Books(Line.Split(","c)(0)) = Line.Split(","c)
         Next
+        For Each Line As String In File.ReadAllLines(Path.Combine(Folder, "orders.csv"))
+            If Not Line.StartsWith("#") AndAlso Line.Contains(",") Then Orders.Add(Line.Split(","c))
+        Next
+        ' Newest first, as the shop lists them.
+        Orders.Sort(Function(x, y) Date.Parse(y(1)).CompareTo(Date.Parse(x(1))))
         Listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
         Listener.Start()
     End Sub
@@ -63,6 +71,12 @@ Public Class StandInServer
             Send(Context, "text/xml", Text.Encoding.UTF8.GetBytes(Rakuten(Query("isbn"), Site).ToString))
         ElseIf Request = "/onca/xml" Then
             Send(Context, "text/xml", Text.Encoding.UTF8.GetBytes(Amazon(Query("ItemId"), Site).ToString))
+        ElseIf Request = "/gp/sign-in.html" Then
+            SendPage(Context, "<form method=""post"" action=""/gp/sign-in.html""><input name=""email""><input name=""password"" type=""password""><input type=""submit"" value=""ログイン""></form>")
+        ElseIf Request = "/gp/css/order-history" Then
+            SendPage(Context, History(If(Query("orderFilter"), "last30"), CInt(If(Query("startIndex"), "0"))))
+        ElseIf Request = "/gp/css/summary/edit.html" Then
+            SendPage(Context, Details(Query("orderID")))
         ElseIf Request.StartsWith("/images/") AndAlso Books.ContainsKey(Path.GetFileNameWithoutExtension(Request)) Then
             Send(Context, "image/jpeg", Cover())
         Else
@@ -74,6 +88,58 @@ Public Class StandInServer
         Context.Response.ContentType = ContentType
         Context.Response.OutputStream.Write(Body, 0, Body.Length)
     End Sub
+
+    ''' <summary>
+    ''' A page of the shop, in Shift-JIS as the shop sends it. Mono's Shift-JIS encoder has no ￥
+    ''' (it reads it back from 81 8F), so those two bytes are written here.
+    ''' </summary>
+    Private Sub SendPage(ByVal Context As HttpListenerContext, ByVal Body As String)
+        Dim ShiftJIS As Text.Encoding = Text.Encoding.GetEncoding("Shift_JIS")
+        Dim Parts As String() = ("<html><head><title>Amazon</title></head><body>" & Body & "</body></html>").Split("￥"c)
+        Dim Page As New List(Of Byte)
+        For i As Integer = 0 To Parts.Length - 1
+            If i > 0 Then Page.AddRange(New Byte() {&H81, &H8F})
+            Page.AddRange(ShiftJIS.GetBytes(Parts(i)))
+        Next
+        Send(Context, "text/html; charset=Shift_JIS", Page.ToArray)
+    End Sub
+
+    ''' <summary>Whether an order lies in a span of the history's pull-down: a year, the last 30 days or 6 months.</summary>
+    Private Function InSpan(ByVal Order As String(), ByVal Span As String) As Boolean
+        Dim Ordered As Date = Date.Parse(Order(1))
+        If Span = "last30" Then Return Ordered >= Today.AddDays(-30)
+        If Span = "months-6" Then Return Ordered >= Today.AddMonths(-6)
+        Return Ordered.Year.ToString = Span
+    End Function
+
+    ''' <summary>
+    ''' One page of the order history: the span pull-down, the page counter and, for each order on
+    ''' the page, its ID and its date. A negative start index is the first page.
+    ''' </summary>
+    Private Function History(ByVal Span As String, ByVal StartIndex As Integer) As String
+        Dim Page As New Text.StringBuilder("<form><select name=""orderFilter""><option value=""last30"">過去30日</option><option value=""months-6"">過去6か月</option>")
+        For Year As Integer = Date.Parse(Orders.Last()(1)).Year To Date.Parse(Orders.First()(1)).Year
+            Page.Append("<option value=""" & Year & """>" & Year & "年</option>")
+        Next
+        Page.Append("</select></form>")
+        Dim Listed As List(Of String()) = Orders.Where(Function(o) InSpan(o, Span)).ToList
+        StartIndex = Math.Max(StartIndex, 0)
+        If Listed.Count > 0 Then
+            Page.Append("<div><strong>ページ： " & (StartIndex \ OrdersPerPage + 1) & " / " & ((Listed.Count - 1) \ OrdersPerPage + 1) & "</strong></div>")
+        End If
+        For Each Order As String() In Listed.Skip(StartIndex).Take(OrdersPerPage)
+            Page.Append("<div class=""order""><ul><li>注文番号：<span>" & Order(0) & "</span></li></ul><span>注文日：</span><h2>" & Order(1) & "</h2></div>")
+        Next
+        Return Page.ToString
+    End Function
+
+    ''' <summary>An order's details page: the item's name in a b holding its product link, its price in a right-aligned td.</summary>
+    Private Function Details(ByVal OrderID As String) As String
+        Dim Order As String() = Orders.FirstOrDefault(Function(o) o(0) = OrderID)
+        If Order Is Nothing Then Return "<p>注文が見つかりません</p>"
+        Return "<table><tr><td><b><a href=""/gp/product/" & Order(4) & """>" & Order(2) & "</a></b></td>" &
+               "<td><table><tr><td valign=""top"" colspan=""2"" align=""right"">￥" & CInt(Order(3)).ToString("#,0") & "</td></tr></table></td></tr></table>"
+    End Function
 
     Private Function Known(ByVal ISBN As String, ByVal Service As String) As String()
         If ISBN IsNot Nothing AndAlso Books.ContainsKey(ISBN) AndAlso (Books(ISBN)(1) = "both" Or Books(ISBN)(1) = Service) Then Return Books(ISBN)
