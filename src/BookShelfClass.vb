@@ -47,8 +47,9 @@ Public Class BookShelfClass
             End Select
             Exit Sub
         End If
-        ' The new serial is the count before the add. For example, with 3 books the new one gets
-        ' 3, and the first book in an empty set gets 0.
+        ' The new serial is one past the highest serial on the shelf, so a serial left by a
+        ' deleted book is not given again. For example, with serials 0 and 2 the new one gets 3,
+        ' and the first book in an empty set gets 0.
         Book.SerialNumber = GetLatestNumberOfBook()
         Me.BookSet.Add(Book) : RaiseEvent TheNumberOfBooksChanged(Me, New System.EventArgs)
     End Sub
@@ -335,7 +336,8 @@ SkipProcess_2:
     ''' <summary>今登録する時の新しいナンバーを取得します</summary>
     ''' <returns>新しいナンバー</returns>
     Public Function GetLatestNumberOfBook() As Integer
-        Return Me.BookSet.Count
+        If Me.BookSet.Count = 0 Then Return 0
+        Return Me.BookSet.Max(Function(b) b.SerialNumber) + 1
     End Function
     ''' <summary>本を検索します</summary>
     ''' <param name="Operation">検索の種類</param>
@@ -441,9 +443,9 @@ SkipProcess_2:
             Dim ir As New IntegretedRequestClass
             ir.GetProductDetails(ENUM_WebAPI_Product_OPERATION.ISBN, Book.ISBNCode.ToString)
             ' Only successful lookups are added. The console line uses ProductDetails whatever the
-            ' Result.
+            ' Result, with no title when nothing was found.
             If ir.Result = Enum_REQUEST_RESULT.Success Then r.AppendBook(ir.ProductDetails)
-            Console.WriteLine(co & "," & ir.ProductDetails.Title)
+            Console.WriteLine(co & "," & ir.ProductDetails?.Title)
             co += 1
         Next
         Return r

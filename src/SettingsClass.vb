@@ -287,8 +287,8 @@ Public Class SettingsClass
     FileIO.SearchOption.SearchTopLevelOnly, pattarn)
 
         Dim FileMRU As New System.Collections.ObjectModel.ObservableCollection(Of String)
-        ' Sorted by creation time with the oldest first; two backups with the same creation time
-        ' would make Add throw on the duplicate key.
+        ' Sorted by creation time with the oldest first; each copy is given its own time below, as
+        ' two backups with the same creation time would make Add throw on the duplicate key.
         Dim backupFileList As New System.Collections.Generic.SortedList(Of DateTime, String)
 
         For Each f As String In files
@@ -310,6 +310,8 @@ Public Class SettingsClass
             i = i + 1
         End While
         System.IO.File.Copy(FilePath.BookShelfCSVPath, strHedder & dateString & strFooter & strExtension, True)
+        ' A copy keeps the source's write time, which Mono also reports as the creation time.
+        System.IO.File.SetLastWriteTime(strHedder & dateString & strFooter & strExtension, Now)
         Dim NewFileInfo As New System.IO.FileInfo(strHedder & dateString & strFooter & strExtension)
         ' The hidden attribute is added to the existing attributes, not in place of them.
         NewFileInfo.Attributes = NewFileInfo.Attributes Or IO.FileAttributes.Hidden

@@ -31,6 +31,8 @@ Partial Public Class frmMain
         Me.tsmiViewPublisher = New System.Windows.Forms.ToolStripMenuItem
         Me.tvBookShelf = New frmTreeViewEX
         Me.tsmiAmazonOrder = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiDelete = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiUpdateShelf = New System.Windows.Forms.ToolStripMenuItem
         Me.dgveBookShelf = New frmDataGridViewEX
         Me.tsBottomMenue = New System.Windows.Forms.StatusStrip
         Me.tslStatus = New System.Windows.Forms.ToolStripStatusLabel
@@ -41,7 +43,7 @@ Partial Public Class frmMain
         '
         'msMainMenue
         '
-        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiRentBooks, Me.tsmiView, Me.tsmiConfig, Me.tsmiConfigUsers, Me.tsmiConfigSeries, Me.tsmiAmazonOrder})
+        Me.msMainMenue.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiAddBooks, Me.tsmiDelete, Me.tsmiUpdateShelf, Me.tsmiRentBooks, Me.tsmiView, Me.tsmiConfig, Me.tsmiConfigUsers, Me.tsmiConfigSeries, Me.tsmiAmazonOrder})
         Me.msMainMenue.Name = "msMainMenue"
         Me.tsmiAddBooks.Name = "tsmiAddBooks"
         Me.tsmiAddBooks.Text = "書籍の追加"
@@ -55,6 +57,10 @@ Partial Public Class frmMain
         Me.tsmiConfigSeries.Text = "シリーズ設定"
         Me.tsmiAmazonOrder.Name = "tsmiAmazonOrder"
         Me.tsmiAmazonOrder.Text = "Amazon注文履歴"
+        Me.tsmiDelete.Name = "tsmiDelete"
+        Me.tsmiDelete.Text = "削除"
+        Me.tsmiUpdateShelf.Name = "tsmiUpdateShelf"
+        Me.tsmiUpdateShelf.Text = "蔵書情報の更新"
         Me.tsmiView.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiViewSeries, Me.tsmiViewAuthor, Me.tsmiViewPublisher})
         Me.tsmiView.Name = "tsmiView"
         Me.tsmiView.Text = "表示"
@@ -119,6 +125,8 @@ Partial Public Class frmMain
     Friend WithEvents tsmiViewPublisher As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tvBookShelf As frmTreeViewEX
     Friend WithEvents tsmiAmazonOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiUpdateShelf As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents dgveBookShelf As frmDataGridViewEX
     Friend WithEvents tsBottomMenue As System.Windows.Forms.StatusStrip
     Friend WithEvents tslStatus As System.Windows.Forms.ToolStripStatusLabel

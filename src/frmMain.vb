@@ -5,6 +5,8 @@ Public Class frmMain
 
     ''' <summary>How the tree groups the books.</summary>
     Private TreeElement As Enum_ElementOfBook = Enum_ElementOfBook.Series
+    ''' <summary>When the last automatic backup was made (the start counts as one).</summary>
+    Private LastBackupTime As Date = Now
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SystemConfig = New SettingsClass
@@ -16,16 +18,43 @@ Public Class frmMain
         dgveBookShelf.CreateAllColumns()
         dgveBookShelf.ApplyCellStyleSetting()
         dgveBookShelf.ApplyColumnsSettings(SystemConfig)
-        BookShelf.RegisterDGV(dgveBookShelf)
-        ShowStatus()
-        ShowTree()
+        RefreshShelf()
 
         NotifyIcon.Visible = SystemConfig.IsDisplayNotifyIcon
+        CheckBackupTimeTimer.Interval = SystemConfig.intCheckNewReleaseInterval
+        CheckBackupTimeTimer.Start()
     End Sub
 
-    ''' <summary>Writes the number of books and their summed price to the status line.</summary>
-    Public Sub ShowStatus()
+    ''' <summary>Shows the shelf again in the grid, the status line (number of books and their summed price) and the tree.</summary>
+    Public Sub RefreshShelf()
+        dgveBookShelf.Rows.Clear()
+        BookShelf.RegisterDGV(dgveBookShelf)
         tsBottomMenue.Items(tslStatus.Name).Text = "書籍数：" & BookShelf.BookSet.Count.ToString & "冊  総価格:" & BookShelf.TheLumpSum.ToString("C")
+        ShowTree()
+    End Sub
+
+    ''' <summary>Makes a backup when intBackupInterval minutes (0: never) have passed since the last one.</summary>
+    Private Sub CheckBackupTimeTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBackupTimeTimer.Tick
+        If SystemConfig.intBackupInterval > 0 AndAlso Now >= LastBackupTime.AddMinutes(SystemConfig.intBackupInterval) Then
+            SystemConfig.MakeBackup()
+            LastBackupTime = Now
+        End If
+    End Sub
+
+    ''' <summary>Deletes the books of the selected rows and saves the shelf.</summary>
+    Private Sub tsmiDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiDelete.Click
+        For Each Row As DataGridViewRow In dgveBookShelf.SelectedRows
+            BookShelf.DeleteBook(CInt(Row.Cells("ColumnSerialNumber").Value))
+        Next
+        BookShelf.RegisterCSVs()
+        RefreshShelf()
+    End Sub
+
+    ''' <summary>Replaces the shelf with the books as the catalogue services now give them.</summary>
+    Private Sub tsmiUpdateShelf_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiUpdateShelf.Click
+        BookShelf = BookShelf.ConvertToLatestCSVField()
+        BookShelf.RegisterCSVs()
+        RefreshShelf()
     End Sub
 
     ''' <summary>Fills the tree again from the shelf.</summary>
