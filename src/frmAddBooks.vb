@@ -127,9 +127,7 @@ Public Class frmAddBooks
         AddBooks_txtISBNCode.Focus()
 
 
-        frmMain.dgveBookShelf.Rows.Clear()
-        BookShelf.RegisterDGV(frmMain.dgveBookShelf)
-        frmMain.ShowTree()
+        frmMain.RefreshShelf()
     End Sub
 
     Private Sub AddBooks_ptbCoverImage_Click(sender As Object, e As EventArgs) Handles AddBooks_ptbCoverImage.Click
@@ -153,11 +151,7 @@ Public Class frmAddBooks
         ' Load adds the items again, so clearing here prevents duplicates on reopening.
         Me.cbbDepository.Items.Clear()
 
-        frmMain.dgveBookShelf.Rows.Clear()
-        BookShelf.RegisterDGV(frmMain.dgveBookShelf)
-        frmMain.ShowTree()
-
-        frmMain.tsBottomMenue.Items(frmMain.tslStatus.Name).Text = "書籍数：" & BookShelf.BookSet.Count.ToString & "冊  総価格:" & BookShelf.TheLumpSum.ToString("C")
+        frmMain.RefreshShelf()
     End Sub
 
 

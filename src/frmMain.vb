@@ -25,7 +25,10 @@ Public Class frmMain
         CheckBackupTimeTimer.Start()
     End Sub
 
-    ''' <summary>Shows the shelf again in the grid, the status line (number of books and their summed price) and the tree.</summary>
+    ''' <summary>
+    ''' Shows the shelf again in the grid, the status line (number of books and their summed
+    ''' price) and the tree.
+    ''' </summary>
     Public Sub RefreshShelf()
         dgveBookShelf.Rows.Clear()
         BookShelf.RegisterDGV(dgveBookShelf)
@@ -58,7 +61,7 @@ Public Class frmMain
     End Sub
 
     ''' <summary>Fills the tree again from the shelf.</summary>
-    Public Sub ShowTree()
+    Private Sub ShowTree()
         tvBookShelf.Nodes.Clear()
         BookShelf.RegisterTreeView(tvBookShelf, TreeElement)
     End Sub
