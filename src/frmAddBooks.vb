@@ -133,7 +133,7 @@ Public Class frmAddBooks
     Private Sub AddBooks_ptbCoverImage_Click(sender As Object, e As EventArgs) Handles AddBooks_ptbCoverImage.Click
 
         If tempRequest.ProductDetails.DetailURL <> "" Then
-            System.Diagnostics.Process.Start(tempRequest.ProductDetails.DetailURL)
+            Process.Start(tempRequest.ProductDetails.DetailURL)
 
         End If
     End Sub

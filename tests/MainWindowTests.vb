@@ -14,4 +14,24 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TitleClickHandsTheDetailPageToTheBrowser()
+        Dim url As String = TestFolder.StandInSite & "/dp/9784101092058"
+        Using folder As New TestFolder({TestFolder.BookLine(0, 9784101092058UL, "坊っちゃん", "ボッチャン", 440, "夏目漱石", "新潮社", url)})
+            Dim clicked As String = Path.Combine(folder.Path, "clicked.txt")
+            File.WriteAllText("browser.sh", "echo ""$1"" > " & clicked)
+            Environment.SetEnvironmentVariable("BROWSER", "sh " & Path.Combine(folder.Path, "browser.sh"))
+            Dim main As New frmMain
+            main.Show()
+            GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(
+                main.dgveBookShelf, {New DataGridViewCellEventArgs(main.dgveBookShelf.Columns("ColumnTitle").Index, 0)})
+            For i As Integer = 1 To 100
+                If File.Exists(clicked) AndAlso File.ReadAllText(clicked) <> "" Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal(url, File.ReadAllText(clicked).Trim)
+            main.Close()
+        End Using
+    End Sub
+
 End Class

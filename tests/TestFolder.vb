@@ -27,10 +27,10 @@ Public Class TestFolder
     End Sub
 
     ''' <summary>A book line as ConvertBookClassToCSVLine writes it.</summary>
-    Public Shared Function BookLine(ByVal Serial As Integer, ByVal ISBN As ULong, ByVal Title As String, ByVal Kana As String, ByVal Price As Integer, ByVal Author As String, ByVal Publisher As String) As String
+    Public Shared Function BookLine(ByVal Serial As Integer, ByVal ISBN As ULong, ByVal Title As String, ByVal Kana As String, ByVal Price As Integer, ByVal Author As String, ByVal Publisher As String, Optional ByVal DetailURL As String = "") As String
         Dim b As New BookClass(0)
         b.SerialNumber = Serial : b.ISBNCode = ISBN : b.Title = Title : b.TitleKana = Kana
-        b.Price = Price : b.Author = Author : b.Publisher = Publisher
+        b.Price = Price : b.Author = Author : b.Publisher = Publisher : b.DetailURL = DetailURL
         Return New BookShelfClass().ConvertBookClassToCSVLine(b)
     End Function
 
