@@ -7,15 +7,37 @@ Public Class CatalogueTests
     End Function
 
     <Fact>
-    Public Sub MergesTheTwoServicesAnswers()
+    Public Sub AddsABookThroughItsScreen()
         Using New TestFolder
             TestFolder.UseStandIn()
-            Dim both = Lookup("9784101092058")
-            Assert.Equal(Enum_REQUEST_RESULT.Success, both.Result)
-            Assert.Equal("坊っちゃん", both.ProductDetails.Title)
-            Assert.Equal("ボッチャン", both.ProductDetails.TitleKana)
-            Assert.Equal(TestFolder.StandInSite & "/dp/9784101092058", both.ProductDetails.DetailURL)
+            SystemConfig.SaveSattings()
+            Dim main As frmMain = BookShelfApplication.My.MyProject.Forms.frmMain
+            main.Show()
+            Dim add As New frmAddBooks
+            add.Show()
+            add.AddBooks_txtISBNCode.Text = "978-4-10-109205-8"
+            add.AddBooks_cmdSearch.PerformClick()
+            add.AddBooks_cmdRegister.PerformClick()
 
+            Dim saved As New BookShelfClass
+            saved.LoadBooksData()
+            Dim book As BookClass = saved.BookSet.Single
+            Assert.Equal(9784101092058UL, book.ISBNCode)
+            ' Both services know it: Rakuten's title and kana, Amazon's record.
+            Assert.Equal("坊っちゃん", book.Title)
+            Assert.Equal("ボッチャン", book.TitleKana)
+            Assert.Equal(TestFolder.StandInSite & "/dp/9784101092058", book.DetailURL)
+            Assert.True(File.Exists(Path.Combine(SystemConfig.FilePath.StoreImagesFolderPath, "9784101092058.jpg")))
+            Assert.Equal("書籍数：1冊  総価格:" & 440.ToString("C"), main.tslStatus.Text)
+            add.Close()
+            main.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TakesTheAnswerOfTheOneServiceThatKnowsTheBook()
+        Using New TestFolder
+            TestFolder.UseStandIn()
             Dim rakutenOnly = Lookup("9784088725260")
             Assert.Equal(Enum_REQUEST_RESULT.Success, rakutenOnly.Result)
             Assert.Equal("ワンピース(2)", rakutenOnly.ProductDetails.Title)

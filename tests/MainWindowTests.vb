@@ -15,6 +15,23 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SettingsDialogHidesAColumnAndSavesIt()
+        Using New TestFolder
+            Dim main As frmMain = BookShelfApplication.My.MyProject.Forms.frmMain
+            main.Show()
+            Dim config As New frmConfig
+            config.Show()
+            config.Config_chkPrice.Checked = False
+            config.Config_cmdOK.PerformClick()
+            Assert.False(main.dgveBookShelf.Columns("ColumnPrice").Visible)
+            Dim saved As New SettingsClass
+            saved.LoadSetiings()
+            Assert.False(saved.IsVisiblePrice)
+            main.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TitleClickHandsTheDetailPageToTheBrowser()
         Dim url As String = TestFolder.StandInSite & "/dp/9784101092058"
         Using folder As New TestFolder({TestFolder.BookLine(0, 9784101092058UL, "坊っちゃん", "ボッチャン", 440, "夏目漱石", "新潮社", url)})
