@@ -21,31 +21,28 @@ Public Class BookClass
 	Public Tag2 As String				'タグ状のもの2
 	Public Tag3 As String				'タグ状のもの3
 	Public Sub New(Optional ByVal ISBN As ULong = 0)
-		If ISBN <> 0 Then
-		Else
-			Me.SerialNumber = 0
-			Me.ISBNCode = 0
-			Me.Title = ""
-			Me.TitleKana = ""
-			Me.Price = 0
-			Me.Author = ""
-			Me.Publisher = ""
-			' Nothing on a Date yields Date's minimum value, so a missing date reads as that value
-			' rather than as empty.
-			Me.ReleasedDate = Nothing	'取得したデータ次第では欠損の可能性
-			Me.FirstRegisteredDate = Nothing
-			Me.LastRegisteredDate = Nothing
-			Me.DetailURL = ""
-			Me.CoverImageURL = ""
-			Me.Depository = ENUM_Depository.Unknown
-			' A new record starts at one copy owned.
-			Me.PossessionNumber = 1
-			Me.IsRented = False
-			Me.Category = ""
-			Me.Tag1 = ""
-			Me.Tag2 = ""
-			Me.Tag3 = ""
-		End If
+		Me.SerialNumber = 0
+		Me.ISBNCode = ISBN
+		Me.Title = ""
+		Me.TitleKana = ""
+		Me.Price = 0
+		Me.Author = ""
+		Me.Publisher = ""
+		' Nothing on a Date yields Date's minimum value, so a missing date reads as that value
+		' rather than as empty.
+		Me.ReleasedDate = Nothing	'取得したデータ次第では欠損の可能性
+		Me.FirstRegisteredDate = Nothing
+		Me.LastRegisteredDate = Nothing
+		Me.DetailURL = ""
+		Me.CoverImageURL = ""
+		Me.Depository = ENUM_Depository.Unknown
+		' A new record starts at one copy owned.
+		Me.PossessionNumber = 1
+		Me.IsRented = False
+		Me.Category = ""
+		Me.Tag1 = ""
+		Me.Tag2 = ""
+		Me.Tag3 = ""
 	End Sub
 
 	Public Shared ReadOnly Property TheNumberOfFields() As Integer
@@ -54,9 +51,8 @@ Public Class BookClass
 			Dim T As Type = GetType(BookClass)
 			Dim Meminfo() As MemberInfo
 			Dim ItemOfMember As MemberInfo
-			' Counts every declared member, not only fields: constructors, the property and its
-			' accessor, and the fields all add one, so any new member changes the result.
-			Meminfo = T.GetMembers(BindingFlags.DeclaredOnly Or BindingFlags.Instance _
+			' Counts the declared fields, one per CSV column.
+			Meminfo = T.GetFields(BindingFlags.DeclaredOnly Or BindingFlags.Instance _
 										Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
 			For Each ItemOfMember In Meminfo
 				TheNumberOfFields2 += 1

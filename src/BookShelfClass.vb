@@ -90,7 +90,9 @@ Public Class BookShelfClass
     ''' <param name="Serial">削除対象の通し番号</param>
     ''' <param name="Confirm">削除前に確認するかどうか</param>
     Public Sub DeleteBook(ByVal Serial As Integer, Optional ByVal Confirm As Boolean = False)
+        If Confirm = True AndAlso MsgBox("この本を削除しますか？", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
         BookSet.RemoveAll(Function(s As BookClass) s.SerialNumber = Serial)
+        RaiseEvent TheNumberOfBooksChanged(Me, New System.EventArgs)
     End Sub
     ''' <summary>CSVファイルの内容を読み込みます</summary>
     ''' <param name="CSVFilePath">CSVファイルのPATH</param>
@@ -109,13 +111,17 @@ Public Class BookShelfClass
         ' The first line is the FieldName header and is skipped. The file created on
         ' FileNotFoundException is empty, so ReadLine returns nothing and the loop does not run.
         sr.ReadLine()
-        Do While sr.EndOfStream = False
-            str = Split(sr.ReadLine, ",")
-            ' Rows are added to whatever BookSet already holds; the list is not cleared first, so
-            ' calling this twice lists each book twice.
-            BookSet.Add(ConvertCSVLineToBookClass(str))
-        Loop
-        sr.Close()
+        ' A row that fails to parse stops the load, and the file is closed all the same.
+        Try
+            Do While sr.EndOfStream = False
+                str = Split(sr.ReadLine, ",")
+                ' Rows are added to whatever BookSet already holds; the list is not cleared first, so
+                ' calling this twice lists each book twice.
+                BookSet.Add(ConvertCSVLineToBookClass(str))
+            Loop
+        Finally
+            sr.Close()
+        End Try
         RaiseEvent TheNumberOfBooksChanged(Me, New System.EventArgs)
     End Sub
     ''' <summary>すべてのデータをDGVに登録します</summary>
@@ -295,13 +301,13 @@ SkipProcess_2:
         With Book
             sb.Append(.SerialNumber & ",")
             sb.Append(.ISBNCode & ",")
-            ' Commas in Title and Author become periods so that splitting on "," keeps the columns
+            ' Commas in the text fields become periods so that splitting on "," keeps the columns
             ' in place. For example, "A, B" is stored as "A. B".
             sb.Append(.Title.Replace(",", ".") & ",")
-            sb.Append(.TitleKana & ",")
+            sb.Append(.TitleKana.Replace(",", ".") & ",")
             sb.Append(.Price & ",")
             sb.Append(.Author.Replace(",", ".") & ",")
-            sb.Append(.Publisher & ",")
+            sb.Append(.Publisher.Replace(",", ".") & ",")
             sb.Append(.ReleasedDate & ",")
             sb.Append(.FirstRegisteredDate & ",")
             sb.Append(.LastRegisteredDate & ",")
@@ -310,12 +316,12 @@ SkipProcess_2:
             sb.Append(.Depository.ToString & ",")
             sb.Append(.PossessionNumber & ",")
             sb.Append(.IsRented & ",")
-            sb.Append(.Category & ",")
-            sb.Append(.Tag1 & ",")
-            sb.Append(.Tag2 & ",")
+            sb.Append(.Category.Replace(",", ".") & ",")
+            sb.Append(.Tag1.Replace(",", ".") & ",")
+            sb.Append(.Tag2.Replace(",", ".") & ",")
             ' The comma after Tag3 leaves one empty element at the end after Split. Readers index
             ' by ENUM_COLUMNINDEX, so it is never read.
-            sb.Append(.Tag3 & ",")
+            sb.Append(.Tag3.Replace(",", ".") & ",")
         End With
         Return sb.ToString
     End Function
@@ -426,7 +432,7 @@ SkipProcess_2:
         Dim r As New BookShelfClass
         ' Each book is looked up online in turn. Books the service does not return are left out of
         ' the new shelf, and AppendBook may ask about duplicates.
-        For Each Book As BookClass In BookShelf.BookSet
+        For Each Book As BookClass In Me.BookSet
             Dim RBS As New RakutenBooksSearchClass
             RBS.GetProductDetails(ENUM_WebAPI_Product_OPERATION.ISBN, Book.ISBNCode.ToString)
             If RBS.Result = Enum_REQUEST_RESULT.Success Then r.AppendBook(RBS.ProductDetails)

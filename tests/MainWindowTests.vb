@@ -2,12 +2,14 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub StartListsTheShelfAndItsTotal()
-        Using folder As New TestFolder({TestFolder.BookLine(0, 9784101092058UL, "坊っちゃん", "ボッチャン", 440, "夏目漱石", "新潮社"),
+        Using folder As New TestFolder({TestFolder.BookLine(0, 9784101092058UL, "坊っちゃん", "ボッチャン", 440, "夏目漱石", "新潮社,新潮文庫"),
                                         TestFolder.BookLine(1, 9784088725093UL, "ワンピース(1)", "ワンピース", 460, "尾田栄一郎", "集英社")})
             Dim main As New frmMain
             main.Show()
             Assert.Equal(2, main.dgveBookShelf.Rows.Count)
             Assert.Equal("坊っちゃん", main.dgveBookShelf.Rows(0).Cells("ColumnTitle").Value)
+            Assert.Equal("新潮社.新潮文庫", main.dgveBookShelf.Rows(0).Cells("ColumnPublisher").Value)
+            Assert.Equal(BookShelfClass.FieldName.Split(","c).Length, BookShelf.TheNumberOfCSVField)
             Assert.False(main.dgveBookShelf.Columns("ColumnISBNCode").Visible)
             Assert.Equal("書籍数：2冊  総価格:" & 900.ToString("C"), main.tslStatus.Text)
             main.Close()

@@ -25,8 +25,8 @@ Public Class ShelfUpkeepTests
             Assert.Equal({0, 2}, SavedSerials())
             Assert.Equal(2, main.dgveBookShelf.Rows.Count)
 
-            Dim added As New BookClass(0)
-            added.ISBNCode = 9784003101018UL : added.Title = "こころ"
+            Dim added As New BookClass(9784003101018UL)
+            added.Title = "こころ"
             BookShelf.RegisterCSV(added, SystemConfig.FilePath.BookShelfCSVPath)
             Assert.Equal(3, added.SerialNumber)
             main.RefreshShelf()
