@@ -142,10 +142,12 @@ Public Class SettingsClass
         Dim NewSetting As SettingsClass
 
         'XMLファイルを読み込み
-        NewSetting = CType(xmlSer.Deserialize(fs), SettingsClass)
-
-        '閉じる
-        fs.Close()
+        Try
+            NewSetting = CType(xmlSer.Deserialize(fs), SettingsClass)
+        Finally
+            '閉じる
+            fs.Close()
+        End Try
 
         'ネットワーク上のファイル
         IsOnNetwork = NewSetting.IsOnNetwork

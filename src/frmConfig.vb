@@ -82,6 +82,7 @@ Public Class frmConfig
 
         '確認ダイアログ
         Config_chkConfirmAddBooksSequenceCSV.Checked = SystemConfig.IsConfirmAddBooks
+        Config_chkConfirmAddBooksSequenceImage.Checked = SystemConfig.IsConfirmOverwriteAddBooksImage
 
         'トレイアイコン
         Config_chkDisplayNotifyIcon.Checked = SystemConfig.IsDisplayNotifyIcon
@@ -319,7 +320,8 @@ Public Class frmConfig
         frmMain.dgveBookShelf.ApplyColumnsSettings(SystemConfig)
 
 
-        frmMain.CheckBackupTimeTimer.Interval = SystemConfig.intCheckNewReleaseInterval
+        ' The backup timer ticks once per backup interval, given in minutes (0, no backups: once a minute).
+        frmMain.CheckBackupTimeTimer.Interval = Math.Max(SystemConfig.intBackupInterval, 1) * 60000
 
 
         ' This handler serves both OK and Apply. Only OK closes the dialog, so Apply saves and

@@ -5,8 +5,6 @@ Public Class frmMain
 
     ''' <summary>How the tree groups the books.</summary>
     Private TreeElement As Enum_ElementOfBook = Enum_ElementOfBook.Series
-    ''' <summary>When the last automatic backup was made (the start counts as one).</summary>
-    Private LastBackupTime As Date = Now
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SystemConfig = New SettingsClass
@@ -21,7 +19,7 @@ Public Class frmMain
         RefreshShelf()
 
         NotifyIcon.Visible = SystemConfig.IsDisplayNotifyIcon
-        CheckBackupTimeTimer.Interval = SystemConfig.intCheckNewReleaseInterval
+        CheckBackupTimeTimer.Interval = Math.Max(SystemConfig.intBackupInterval, 1) * 60000
         CheckBackupTimeTimer.Start()
     End Sub
 
@@ -36,12 +34,9 @@ Public Class frmMain
         ShowTree()
     End Sub
 
-    ''' <summary>Makes a backup when intBackupInterval minutes (0: never) have passed since the last one.</summary>
+    ''' <summary>Makes a backup each intBackupInterval minutes (0: never).</summary>
     Private Sub CheckBackupTimeTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBackupTimeTimer.Tick
-        If SystemConfig.intBackupInterval > 0 AndAlso Now >= LastBackupTime.AddMinutes(SystemConfig.intBackupInterval) Then
-            SystemConfig.MakeBackup()
-            LastBackupTime = Now
-        End If
+        If SystemConfig.intBackupInterval > 0 Then SystemConfig.MakeBackup()
     End Sub
 
     ''' <summary>Deletes the books of the selected rows and saves the shelf.</summary>

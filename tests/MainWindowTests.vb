@@ -19,6 +19,9 @@ Public Class MainWindowTests
     <Fact>
     Public Sub SettingsDialogHidesAColumnAndSavesIt()
         Using New TestFolder
+            SystemConfig.IsConfirmOverwriteAddBooksImage = True
+            SystemConfig.intBackupInterval = 60
+            SystemConfig.SaveSattings()
             Dim main As frmMain = BookShelfApplication.My.MyProject.Forms.frmMain
             main.Show()
             Dim config As New frmConfig
@@ -26,9 +29,11 @@ Public Class MainWindowTests
             config.Config_chkPrice.Checked = False
             config.Config_cmdOK.PerformClick()
             Assert.False(main.dgveBookShelf.Columns("ColumnPrice").Visible)
+            Assert.Equal(60 * 60000, main.CheckBackupTimeTimer.Interval)
             Dim saved As New SettingsClass
             saved.LoadSetiings()
             Assert.False(saved.IsVisiblePrice)
+            Assert.True(saved.IsConfirmOverwriteAddBooksImage)
             main.Close()
         End Using
     End Sub
