@@ -29,17 +29,19 @@ Public Class AmazonProductSearchClass
     Public Property CanGetCoverImage As Boolean
 
     Public Sub GetProductDetails(ByVal Operation As ENUM_WebAPI_Product_OPERATION, ByVal Parameter As String) Implements IRequest.GetProductDetails
-        ' The parameter is stored as ISBNCode even for ASIN lookups.
-        ProductDetails.ISBNCode = Parameter
+        ' The parameter is stored as ISBNCode even for ASIN lookups, without hyphens, and an
+        ' ISBN-10 (its check digit may be X) as its ISBN-13.
+        Dim ISBN As String = Parameter.Replace("-", "")
+        ProductDetails.ISBNCode = If(ISBN.Length = 10, ToISBN13(ISBN), CULng(ISBN))
         GetDestinatedURL(Operation, Parameter)
         GetXMLDetails(DestinatedURL)
     End Sub
 
     Private Sub GetDestinatedURL(ByVal Operation As ENUM_WebAPI_Product_OPERATION, ByVal Parameter As String)
         Dim URI As String, signature As String
-        ' Add throws on a duplicate key, so one instance can build one URL unless RequestDetail is
-        ' replaced.
+        ' The previous lookup's parameters are cleared first, as Add throws on a duplicate key.
         With RequestDetail
+            .Clear()
             .Add("AWSAccessKeyId", AccessKeyID)
             .Add("AssociateTag", AssociateTag)
             .Add("Service", "AWSECommerceService")

@@ -9,7 +9,8 @@ Public Class RakutenBooksSearchClass
     Public Const AffiliateID As String = "YOUR_RAKUTEN_AFFILIATE_ID"
 
     ''' <summary>
-    ''' Base endpoint from the settings; the query string is appended to it in GetProductDetails.
+    ''' The last request's URL: GetProductDetails appends the query string to the base endpoint from
+    ''' the settings.
     ''' </summary>
     Public Property DestinatedURL As String = SystemConfig.strRakutenAPIURL Implements IRequest.DestinatedURL
     Public Property ProductDetails As BookClass = New BookClass(0) Implements IRequest.ProductDetails
@@ -37,7 +38,7 @@ Public Class RakutenBooksSearchClass
         Dim salesDate As XName = altNS.GetName("salesDate")
 
         If Operation = ENUM_WebAPI_Product_OPERATION.ISBN Then
-            Dim sb As New Text.StringBuilder(Me.DestinatedURL)
+            Dim sb As New Text.StringBuilder(SystemConfig.strRakutenAPIURL)
             sb.Append("developerId=" & AmazonProductSearchClass.EncodeRFC3986(DeveloperID))
             sb.Append("&affiliateId=" & AmazonProductSearchClass.EncodeRFC3986(AffiliateID))
             sb.Append("&operation=BooksBookSearch")
@@ -46,10 +47,10 @@ Public Class RakutenBooksSearchClass
             sb.Append("&isbn=" & AmazonProductSearchClass.EncodeRFC3986(parameter))
             Me.DestinatedURL = sb.ToString()
 
-            ' Set before the request is made, so a failed lookup still keeps the ISBN. CULng
-            ' throws on input that is not purely numeric, such as hyphenated ISBNs or a trailing X
-            ' check digit.
-            Me.ProductDetails.ISBNCode = CULng(parameter)
+            ' Set before the request is made, so a failed lookup still keeps the ISBN. Hyphens
+            ' are dropped, and an ISBN-10 (its check digit may be X) is kept as its ISBN-13.
+            Dim ISBN As String = parameter.Replace("-", "")
+            Me.ProductDetails.ISBNCode = If(ISBN.Length = 10, ToISBN13(ISBN), CULng(ISBN))
 
             ' Loads synchronously over the network; connection and XML errors are not caught here.
             xe = XDocument.Load(Me.DestinatedURL)

@@ -32,8 +32,9 @@ Public Class frmAddBooks
         AddBooks_lblResultPublisher.Text = ""
         AddBooks_lblResultReleasedDate.Text = ""
         ' Results are cleared before validation so a rejected or failed search never leaves the
-        ' previous book's data on screen.
+        ' previous book's data on screen, nor a Register button for it.
         AddBooks_ptbCoverImage.Image = My.Resources.noimage
+        AddBooks_cmdRegister.Enabled = False
 
 
         Dim tempISBN_Code As String = AddBooks_txtISBNCode.Text
@@ -77,9 +78,9 @@ Public Class frmAddBooks
                                     "TempCover.jpg", "", "", True, 60000, True,
                                      Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
             AddBooks_ptbCoverImage.ImageLocation = "TempCover.jpg"
-            ' Only an ArgumentNullException marks the cover as unavailable.
+            ' Any failure to download marks the cover as unavailable; the book can still be registered.
             tempRequest.CanGetCoverImage = True
-        Catch ex As ArgumentNullException
+        Catch ex As Exception
             MsgBox("画像を取得できませんでした")
             tempRequest.CanGetCoverImage = False
         End Try
@@ -117,6 +118,8 @@ Public Class frmAddBooks
     Private Sub AddBooks_cmdRegister_Click(sender As Object, e As EventArgs) Handles AddBooks_cmdRegister.Click
 
         BookShelf.RegisterCSV(tempRequest.ProductDetails, SystemConfig.FilePath.BookShelfCSVPath, False)
+        ' A book is registered once per search.
+        AddBooks_cmdRegister.Enabled = False
 
         If tempRequest.CanGetCoverImage = True Then
             BookShelf.RegisterCoverImage(tempRequest.ProductDetails.ISBNCode,

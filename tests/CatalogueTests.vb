@@ -18,6 +18,7 @@ Public Class CatalogueTests
             add.AddBooks_txtISBNCode.Text = "978-4-10-109205-8"
             add.AddBooks_cmdSearch.PerformClick()
             add.AddBooks_cmdRegister.PerformClick()
+            Assert.False(add.AddBooks_cmdRegister.Enabled)
 
             Dim saved As New BookShelfClass
             saved.LoadBooksData()
@@ -64,10 +65,13 @@ Public Class CatalogueTests
             Assert.Equal(460, r.ProductDetails.Price)
             Assert.Equal(New Date(1997, 12, 24), r.ProductDetails.ReleasedDate)
             Assert.Equal(TestFolder.StandInSite & "/images/9784088725093.jpg", r.ProductDetails.CoverImageURL)
+            r.GetProductDetails(ENUM_WebAPI_Product_OPERATION.ISBN, "9784101092058")
+            Assert.Equal("坊っちゃん", r.ProductDetails.Title)
 
             Dim missing As New RakutenBooksSearchClass
-            missing.GetProductDetails(ENUM_WebAPI_Product_OPERATION.ISBN, "9784003101018")
+            missing.GetProductDetails(ENUM_WebAPI_Product_OPERATION.ISBN, "4-00-310101-4")
             Assert.Equal(Enum_REQUEST_RESULT.NotFound, missing.Result)
+            Assert.Equal(9784003101018UL, missing.ProductDetails.ISBNCode)
         End Using
     End Sub
 
@@ -85,9 +89,9 @@ Public Class CatalogueTests
             Assert.Equal(572, a.ProductDetails.Price)
             Assert.Equal(New Date(1989, 4, 17), a.ProductDetails.ReleasedDate)
 
-            Dim missing As New AmazonProductSearchClass
-            missing.GetProductDetails(ENUM_WebAPI_Product_OPERATION.ISBN, "9784088725260")
-            Assert.Equal(Enum_REQUEST_RESULT.AmazonError, missing.Result)
+            a.GetProductDetails(ENUM_WebAPI_Product_OPERATION.ISBN, "4-08-872526-3")
+            Assert.Equal(Enum_REQUEST_RESULT.AmazonError, a.Result)
+            Assert.Equal(9784088725260UL, a.ProductDetails.ISBNCode)
         End Using
     End Sub
 
