@@ -53,10 +53,11 @@ Public Class SeriesSetClass
 
         For Each BOOK In BookShelf.BookSet
             For Each SERIES In Me.SeriesSet
-                If SERIES.SeriesTitleKana = BOOK.TitleKana Then
-                    ' Each matching book overwrites the title, so the last book in BookSet decides
-                    ' the series title.
-                    SERIES.SeriesTitle = RemoveVolumeAndSubtitleLabel(BOOK.Title, False)
+                ' A book without a reading belongs to the placeholder series.
+                If SERIES.SeriesTitleKana = If(BOOK.TitleKana = "", "NANASHI", BOOK.TitleKana) Then
+                    ' Each matching book with a reading overwrites the title, so the last book in
+                    ' BookSet decides the series title; the placeholder keeps its name.
+                    If BOOK.TitleKana <> "" Then SERIES.SeriesTitle = RemoveVolumeAndSubtitleLabel(BOOK.Title, False)
                     SERIES.Author = AddDifference(SERIES.Author, BOOK.Author, True)
                     SERIES.Publisher = AddDifference(SERIES.Publisher, BOOK.Publisher, True)
                     SERIES.ReleaseDate.ReleasedDates.Add(BOOK.ReleasedDate)

@@ -54,6 +54,7 @@ Public Class SeriesTests
             set1.CreateSeriesSet(BookShelf)
             Assert.Equal({"名無し", "坊っちゃん", "ワンピース"}, set1.SeriesSet.Select(Function(s) s.SeriesTitle).ToArray)
             Assert.Equal("尾田栄一郎", set1.SeriesSet(2).Author)
+            Assert.Equal("無名", set1.SeriesSet(0).Author)
             Assert.Equal(2, set1.SeriesSet(2).ReleaseDate.ReleasedDates.Count)
         End Using
     End Sub
