@@ -34,7 +34,7 @@ Public Class AmazonOrderHistoryURLClass
         ' read.
         DocStatus = Doc.LoadString(wc.DownloadString(OrderHistoryURL))
         Doc.CleanAndRepair()
-        ' Reading the counter sets CurrentPage, which downloads the page again.
+        ' Reading the counter sets the current and last page numbers without downloading again.
         GetMaxAndCurrentPage(Doc.Body)
     End Sub
 
@@ -123,8 +123,9 @@ Public Class AmazonOrderHistoryURLClass
             Dim Tmp As String = Node.Value.Replace("ページ：", "")
             Tmp = RemoveWhiteSpace(Tmp)
             Dim MaxAndCurrentPage() As String = Tmp.Split("/"c)
-            ' "2/5" gives current page 2 and max page 5.
-            CurrentPage = CInt(MaxAndCurrentPage(0))
+            ' "2/5" gives current page 2 and max page 5. The field is set, not CurrentPage, whose
+            ' setter would load another page into Doc while its tree is walked here.
+            _CurrentPage = CInt(MaxAndCurrentPage(0))
             MaxPage = CInt(MaxAndCurrentPage(1))
         End If
         For Each ChildNode As TidyNode In Node.ChildNodes
@@ -208,7 +209,7 @@ Public Class AmazonOrderClass
             Dim Tmp As New List(Of AmazonOrderHistoryURLClass)
             Dim sp As String
             For Each sp In Span.Keys
-                Dim O As New AmazonOrderHistoryURLClass(0, sp)
+                Dim O As New AmazonOrderHistoryURLClass(1, sp)
                 Tmp.Add(O)
             Next
             Return Tmp
@@ -308,9 +309,10 @@ Public Class AmazonOrderClass
 
     Private Sub GetPulldownMenue(Node As TidyNode)
 
-        For Each SpanElement As DictionaryEntry In Span
+        ' A copy is walked, as setting a flag changes the Hashtable itself.
+        For Each SpanElement As DictionaryEntry In New Hashtable(Span)
             If Node.Value.Contains(SpanElement.Key.ToString()) = True Then
-                SpanElement.Value = True
+                Span(SpanElement.Key) = True
             End If
         Next
 
@@ -348,9 +350,9 @@ Public Class AmazonOrderClass
             End If
         End If
 
-        ' The date text is taken from the h2 that follows the label node. CDate parses it with the
-        ' current culture.
-        If Node.Value.Contains("注文日：") And Node.NextSibling.IsH2 Then
+        ' The date text is taken from the h2 that follows the label node; a node with no next
+        ' sibling is passed over. CDate parses it with the current culture.
+        If Node.Value.Contains("注文日：") AndAlso Node.NextSibling IsNot Nothing AndAlso Node.NextSibling.IsH2 Then
             OrderDate.Add(CDate(Node.NextSibling.Value))
         End If
 

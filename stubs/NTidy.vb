@@ -41,7 +41,7 @@ Namespace NTidy
         End Sub
 
         Private Function IsElement(ByVal Name As String) As Boolean
-            Return _Node IsNot Nothing AndAlso _Node.NodeType = HtmlNodeType.Element AndAlso _Node.Name = Name
+            Return _Node.NodeType = HtmlNodeType.Element AndAlso _Node.Name = Name
         End Function
 
         Public ReadOnly Property IsStrong As Boolean
@@ -70,10 +70,9 @@ Namespace NTidy
             End Get
         End Property
 
-        ''' <summary>The node's inner markup; empty for the blank node that stands for a missing one.</summary>
+        ''' <summary>The node's inner markup.</summary>
         Public ReadOnly Property Value As String
             Get
-                If _Node Is Nothing Then Return ""
                 Return _Node.InnerHtml
             End Get
         End Property
@@ -81,19 +80,18 @@ Namespace NTidy
         Public ReadOnly Property ChildNodes As List(Of TidyNode)
             Get
                 Dim r As New List(Of TidyNode)
-                If _Node IsNot Nothing Then
-                    For Each n As HtmlNode In _Node.ChildNodes
-                        r.Add(New TidyNode(n))
-                    Next
-                End If
+                For Each n As HtmlNode In _Node.ChildNodes
+                    r.Add(New TidyNode(n))
+                Next
                 Return r
             End Get
         End Property
 
-        ''' <summary>Never Nothing: past the last node it is a blank node.</summary>
+        ''' <summary>Nothing past the last node.</summary>
         Public ReadOnly Property NextSibling As TidyNode
             Get
-                Return New TidyNode(If(_Node Is Nothing, Nothing, _Node.NextSibling))
+                If _Node.NextSibling Is Nothing Then Return Nothing
+                Return New TidyNode(_Node.NextSibling)
             End Get
         End Property
     End Class

@@ -25,10 +25,10 @@ Public Class OrderHistoryTests
         Using New TestFolder
             TestFolder.UseStandIn()
             SystemConfig.strAmazonURL = TestFolder.StandInSite
-            Dim withOrders As New AmazonOrderHistoryURLClass(0, "2012")
+            Dim withOrders As New AmazonOrderHistoryURLClass(1, "2012")
             Assert.Equal(1, withOrders.CurrentPage)
             Assert.Equal(1, withOrders.MaxPage)
-            Assert.Equal(0, New AmazonOrderHistoryURLClass(0, "2005").MaxPage)
+            Assert.Equal(0, New AmazonOrderHistoryURLClass(1, "2005").MaxPage)
         End Using
     End Sub
 

@@ -114,7 +114,7 @@ Public Class StandInServer
 
     ''' <summary>
     ''' One page of the order history: the span pull-down, the page counter and, for each order on
-    ''' the page, its ID and its date. A negative start index is the first page.
+    ''' the page, its ID and its date.
     ''' </summary>
     Private Function History(ByVal Span As String, ByVal StartIndex As Integer) As String
         Dim Page As New Text.StringBuilder("<form><select name=""orderFilter""><option value=""last30"">過去30日</option><option value=""months-6"">過去6か月</option>")
@@ -123,7 +123,6 @@ Public Class StandInServer
         Next
         Page.Append("</select></form>")
         Dim Listed As List(Of String()) = Orders.Where(Function(o) InSpan(o, Span)).ToList
-        StartIndex = Math.Max(StartIndex, 0)
         If Listed.Count > 0 Then
             Page.Append("<div><strong>ページ： " & (StartIndex \ OrdersPerPage + 1) & " / " & ((Listed.Count - 1) \ OrdersPerPage + 1) & "</strong></div>")
         End If
