@@ -124,7 +124,7 @@ Module Module1
         If hankaku Then
             original = original.Replace("　", " ")  ' 全角空白を空白に統一
         Else
-            original = original.Replace("　", " ")
+            original = original.Replace(" ", "　")
         End If
         Return original
     End Function

@@ -73,7 +73,7 @@ Public Class UserDatasClass
             'カンマ含んでいる場合
             If Not String.IsNullOrWhiteSpace(strRow) And strRow.Contains(",") = True Then
                 '1行をカンマで分割して配列に格納する
-                data = Split(strRow, ",")
+                data = Split(strRow, ",", 2)
 
                 Dim shelf As New UserClass
 
@@ -102,7 +102,7 @@ Public Class UserDatasClass
 
         'IDの書き込み
         strContent = UserData.UserID
-        ' Neither value is quoted, so a comma in the name splits the field on reload.
+        ' Neither value is quoted; on reload only the first comma ends the ID, so a name keeps its commas.
         strContent = strContent & ","
         '氏名の書き込み
         strContent = strContent & UserData.UserName
