@@ -297,7 +297,7 @@ SkipProcess_2:
     ''' <param name="Book">変換するBookClassオブジェクト</param>
     ''' <returns>変換されたCSVの１行</returns>
     Public Function ConvertBookClassToCSVLine(ByVal Book As BookClass) As String
-        Dim sb As New System.Text.StringBuilder(300)
+        Dim sb As New System.Text.StringBuilder(SBBuffer)
         With Book
             sb.Append(.SerialNumber & ",")
             sb.Append(.ISBNCode & ",")

@@ -297,9 +297,9 @@ Public Class SettingsClass
             backupFileList.Add(System.IO.File.GetCreationTime(f), f)
         Next
 
-        ' Only the oldest backup is removed per call: with 7 present, one is deleted and the new
-        ' copy brings the count back to 7.
-        If backupFileList.Count >= 7 Then
+        ' Only the oldest backup is removed per call: with BackupNumber present, one is deleted and
+        ' the new copy brings the count back to BackupNumber.
+        If backupFileList.Count >= BackupNumber Then
             System.IO.File.Delete(backupFileList.First.Value)
         End If
 
