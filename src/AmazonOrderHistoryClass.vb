@@ -253,7 +253,7 @@ Public Class AmazonOrderClass
         frmCertification.ShowDialog()
         Dim H As New TidyDocument
         H.SetCharEncoding("shiftjis")
-        Dim DS As TidyStatus = H.LoadString(wc.DownloadString(DefaultOrderHistoryURL))
+        H.LoadString(wc.DownloadString(DefaultOrderHistoryURL))
         H.CleanAndRepair()
 
         ' Flags each span whose key text appears anywhere in the default history page.
@@ -284,7 +284,6 @@ Public Class AmazonOrderClass
     End Sub
 
     Private Sub GetOrderHistoryURL()
-        Dim D As New TidyDocument
     End Sub
 
     Private Sub GetProductDetails(Node As TidyNode)
@@ -322,9 +321,6 @@ Public Class AmazonOrderClass
     End Sub
 
     Public Sub GetOrderIDs()
-
-        Dim H As New TidyDocument
-        H.SetCharEncoding("shiftjis")
 
         Dim BookHistoryURL As AmazonOrderHistoryURLClass
 

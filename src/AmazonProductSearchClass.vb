@@ -38,7 +38,6 @@ Public Class AmazonProductSearchClass
     End Sub
 
     Private Sub GetDestinatedURL(ByVal Operation As ENUM_WebAPI_Product_OPERATION, ByVal Parameter As String)
-        Dim URI As String, signature As String
         ' The previous lookup's parameters are cleared first, as Add throws on a duplicate key.
         With RequestDetail
             .Clear()

@@ -351,7 +351,6 @@ SkipProcess_2:
     ''' <returns>検索結果の本オブジェクトリスト</returns>
     Public Function SearchBookData(ByVal Operation As ENUM_SEARCH_OPERATION, ByVal Para As String) As List(Of BookClass)
         Dim result As New List(Of BookClass)
-        Dim bResult As Boolean = False
         Select Case Operation
             Case ENUM_SEARCH_OPERATION.ISBN
                 For Each itm As BookClass In Me.BookSet
@@ -359,7 +358,6 @@ SkipProcess_2:
                     ' FormatException, but only when BookSet has at least one book.
                     If Convert.ToUInt64(Para) = itm.ISBNCode Then
                         result.Add(itm)
-                        bResult = True
                     End If
                 Next
             Case ENUM_SEARCH_OPERATION.Keyword
@@ -368,7 +366,6 @@ SkipProcess_2:
                     ' wildcards and are not matched as plain characters.
                     If itm.Author Like "*" & Para & "*" Or itm.Category Like "*" & Para & "*" Or itm.Title Like "*" & Para & "*" Or itm.Publisher Like "*" & Para & "*" Or itm.Tag1 Like "*" & Para & "*" Or itm.Tag2 Like "*" & Para & "*" Or itm.Tag3 Like "*" & Para & "*" Then
                         result.Add(itm)
-                        bResult = True
                     End If
                 Next
             Case ENUM_SEARCH_OPERATION.Price
@@ -376,7 +373,6 @@ SkipProcess_2:
                     ' CInt throws InvalidCastException for text that is not numeric. Decimal text
                     ' is rounded before the comparison.
                     If itm.Price = CInt(Para) Then
-                        bResult = True
                         result.Add(itm)
                     End If
                 Next

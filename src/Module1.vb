@@ -196,7 +196,6 @@ Module Module1
         ' Whitespace is removed first so that labels such as " (3)" still match. Every pattern
         ' needs the string to end with a closing bracket.
         If (original Like "*[（(＜<]*#*[）)＞>]" Or original Like "*[（(＜<]*##*[）)＞>]" Or original Like "*[（(＜<]*###*[）)＞>]" Or original Like "*[（(＜<][上中下一二三四五六七八九十][）)＞>]") Then
-            Dim result As String
             Dim ORCs As String = "(<（＜"
             Dim CRCs As String = ")>）＞"
 

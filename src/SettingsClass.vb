@@ -124,12 +124,10 @@ Public Class SettingsClass
             MsgBox("設定ファイルが見つかりません" & vbNewLine _
                    & "新しく設定ファイルを作成します")
 
-            'Xmlシリアライザーを生成
-            Dim xmlSer1 As New System.Xml.Serialization.XmlSerializer(GetType(SettingsClass))
             'ファイルストリームを生成
             Dim fss As New IO.FileStream(FILE_NAME, IO.FileMode.Create)
             'Xmlシリアライザーでファイルストリームに書き込む
-            xmlSer1.Serialize(fss, Me)
+            xmlSer.Serialize(fss, Me)
             'ファイルに書き込んだらファイルストリームを閉じる
             fss.Close()
 
@@ -288,7 +286,6 @@ Public Class SettingsClass
     strMyDocumentsDir, _
     FileIO.SearchOption.SearchTopLevelOnly, pattarn)
 
-        Dim FileMRU As New System.Collections.ObjectModel.ObservableCollection(Of String)
         ' Sorted by creation time with the oldest first; each copy is given its own time below, as
         ' two backups with the same creation time would make Add throw on the duplicate key.
         Dim backupFileList As New System.Collections.Generic.SortedList(Of DateTime, String)

@@ -165,7 +165,6 @@ Public Class UserDatasClass
 
         '読み込む内容を指定して記録
         UserDatas.Clear()
-        Dim addLine As String = ""
 
         ' Rows where either cell is Nothing are dropped, which also drops the grid's empty row for
         ' new entries.
