@@ -47,7 +47,7 @@ Public Class BookClass
 
 	Public Shared ReadOnly Property TheNumberOfFields() As Integer
 		Get
-			Dim TheNumberOfFields2 As Integer = 0
+			Dim FieldCount As Integer = 0
 			Dim T As Type = GetType(BookClass)
 			Dim Meminfo() As MemberInfo
 			Dim ItemOfMember As MemberInfo
@@ -55,9 +55,9 @@ Public Class BookClass
 			Meminfo = T.GetFields(BindingFlags.DeclaredOnly Or BindingFlags.Instance _
 										Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
 			For Each ItemOfMember In Meminfo
-				TheNumberOfFields2 += 1
+				FieldCount += 1
 			Next
-			Return TheNumberOfFields2
+			Return FieldCount
 		End Get
 	End Property
 

@@ -125,11 +125,11 @@ Public Class BookShelfClass
         RaiseEvent TheNumberOfBooksChanged(Me, New System.EventArgs)
     End Sub
     ''' <summary>すべてのデータをDGVに登録します</summary>
-    ''' <param name="dgveFileName">登録先DataGridViewEX</param>
-    Public Sub RegisterDGV(ByRef dgveFileName As frmDataGridViewEX)
+    ''' <param name="dgveBookShelf">登録先DataGridViewEX</param>
+    Public Sub RegisterDGV(ByRef dgveBookShelf As frmDataGridViewEX)
         For Each itm As BookClass In Me.BookSet
             Dim r As New DataGridViewRow()
-            r.CreateCells(dgveFileName)
+            r.CreateCells(dgveBookShelf)
             r.Cells(ENUM_COLUMNINDEX.SerialNumber).Value() = itm.SerialNumber
             r.Cells(ENUM_COLUMNINDEX.ISBNCode).Value() = itm.ISBNCode
             r.Cells(ENUM_COLUMNINDEX.Title).Value() = itm.Title
@@ -149,15 +149,15 @@ Public Class BookShelfClass
             r.Cells(ENUM_COLUMNINDEX.Tag1).Value() = itm.Tag1
             r.Cells(ENUM_COLUMNINDEX.Tag2).Value() = itm.Tag2
             r.Cells(ENUM_COLUMNINDEX.Tag3).Value() = itm.Tag3
-            dgveFileName.Rows.Add(r)
+            dgveBookShelf.Rows.Add(r)
         Next
     End Sub
     ''' <summary>すべてのデータをDGVに登録します</summary>
-    ''' <param name="dgvFileName">登録先DataGridView</param>
-    Public Sub RegisterDGV(ByVal dgvFileName As DataGridView)
+    ''' <param name="dgvBookShelf">登録先DataGridView</param>
+    Public Sub RegisterDGV(ByVal dgvBookShelf As DataGridView)
         For Each itm As BookClass In Me.BookSet
             Dim r As New DataGridViewRow()
-            r.CreateCells(dgvFileName)
+            r.CreateCells(dgvBookShelf)
             r.Cells(ENUM_COLUMNINDEX.SerialNumber).Value() = itm.SerialNumber
             r.Cells(ENUM_COLUMNINDEX.ISBNCode).Value() = itm.ISBNCode
             r.Cells(ENUM_COLUMNINDEX.Title).Value() = itm.Title
@@ -177,12 +177,12 @@ Public Class BookShelfClass
             r.Cells(ENUM_COLUMNINDEX.Tag1).Value() = itm.Tag1
             r.Cells(ENUM_COLUMNINDEX.Tag2).Value() = itm.Tag2
             r.Cells(ENUM_COLUMNINDEX.Tag3).Value() = itm.Tag3
-            dgvFileName.Rows.Add(r)
+            dgvBookShelf.Rows.Add(r)
         Next
     End Sub
     ''' <summary>すべてのデータをTreeViewに登録します</summary>
-    ''' <param name="TreeViewFileName">登録先TreeViewEX</param>
-    Public Sub RegisterTreeView(ByRef TreeViewFileName As frmTreeViewEX, Optional ByVal OperationType As Enum_ElementOfBook = Enum_ElementOfBook.All)
+    ''' <param name="tvBookShelf">登録先TreeViewEX</param>
+    Public Sub RegisterTreeView(ByRef tvBookShelf As frmTreeViewEX, Optional ByVal OperationType As Enum_ElementOfBook = Enum_ElementOfBook.All)
         ' This sorts BookSet in place and changes its order for every caller. Indexes taken from
         ' SearchBookData2 before this call no longer point to the same books.
         BookSet.Sort(AddressOf SeriesSetClass.CompareForSeries)
@@ -193,26 +193,26 @@ Public Class BookShelfClass
             For Each Book As BookClass In Me.BookSet
                 If Book.TitleKana <> "" Then
                     Dim b As Boolean = False
-                    For Each n As TreeNode In TreeViewFileName.Nodes
+                    For Each n As TreeNode In tvBookShelf.Nodes
                         If Seionka(Book.TitleKana).First() = n.Name.First() Then
                             Dim bb As Boolean = False
                             ' Child nodes are looked up by key, so each level depends on the Name
                             ' passed as the first argument to Nodes.Add.
-                            For Each nn As TreeNode In TreeViewFileName.Nodes(n.Name.First()).Nodes
+                            For Each nn As TreeNode In tvBookShelf.Nodes(n.Name.First()).Nodes
                                 If RemoveVolumeAndSubtitleLabel(Book.Title, False) = RemoveVolumeAndSubtitleLabel(nn.Name, False) Then
-                                    TreeViewFileName.Nodes(n.Name.First()).Nodes(RemoveVolumeAndSubtitleLabel(Book.Title, False)).Nodes.Add(Book.Title, Book.Title)
+                                    tvBookShelf.Nodes(n.Name.First()).Nodes(RemoveVolumeAndSubtitleLabel(Book.Title, False)).Nodes.Add(Book.Title, Book.Title)
                                     b = True : bb = True
                                     Exit For
                                 End If
                             Next
                             If bb = True Then Exit For
-                            TreeViewFileName.Nodes(n.Name.First()).Nodes.Add(RemoveVolumeAndSubtitleLabel(Book.Title, False), RemoveVolumeAndSubtitleLabel(Book.Title, False)).Nodes.Add(Book.Title, Book.Title)
+                            tvBookShelf.Nodes(n.Name.First()).Nodes.Add(RemoveVolumeAndSubtitleLabel(Book.Title, False), RemoveVolumeAndSubtitleLabel(Book.Title, False)).Nodes.Add(Book.Title, Book.Title)
                             b = True : Exit For
                         End If
                     Next
-                    If b = False Then TreeViewFileName.Nodes.Add(Seionka(Book.TitleKana).First(), Seionka(Book.TitleKana).First()) : _
-                    TreeViewFileName.Nodes(Seionka(Book.TitleKana).First()).Nodes.Add(RemoveVolumeAndSubtitleLabel(Book.Title, False), RemoveVolumeAndSubtitleLabel(Book.Title, False)) : _
-                    TreeViewFileName.Nodes(Seionka(Book.TitleKana).First()).Nodes(RemoveVolumeAndSubtitleLabel(Book.Title, False)).Nodes.Add(Book.Title, Book.Title)
+                    If b = False Then tvBookShelf.Nodes.Add(Seionka(Book.TitleKana).First(), Seionka(Book.TitleKana).First()) : _
+                    tvBookShelf.Nodes(Seionka(Book.TitleKana).First()).Nodes.Add(RemoveVolumeAndSubtitleLabel(Book.Title, False), RemoveVolumeAndSubtitleLabel(Book.Title, False)) : _
+                    tvBookShelf.Nodes(Seionka(Book.TitleKana).First()).Nodes(RemoveVolumeAndSubtitleLabel(Book.Title, False)).Nodes.Add(Book.Title, Book.Title)
                 End If
             Next
         ElseIf OperationType = Enum_ElementOfBook.Author Then
@@ -220,44 +220,44 @@ Public Class BookShelfClass
                 ' Books with no author or no title get no node.
                 If Book.Author = "" Or Book.Title = "" Then GoTo SkipProcess
                 Dim b As Boolean = False
-                For Each n As TreeNode In TreeViewFileName.Nodes
+                For Each n As TreeNode In tvBookShelf.Nodes
                     If RemoveVolumeAndSubtitleLabel(Book.Author, False) = n.Name Then
-                        TreeViewFileName.Nodes(RemoveVolumeAndSubtitleLabel(Book.Author, False)).Nodes.Add(Book.Title, Book.Title)
+                        tvBookShelf.Nodes(RemoveVolumeAndSubtitleLabel(Book.Author, False)).Nodes.Add(Book.Title, Book.Title)
                         b = True
                         Exit For
                     End If
                 Next
-                If b = False Then TreeViewFileName.Nodes.Add(RemoveVolumeAndSubtitleLabel(Book.Author, False), RemoveVolumeAndSubtitleLabel(Book.Author, False)) : _
-                TreeViewFileName.Nodes(RemoveVolumeAndSubtitleLabel(Book.Author, False)).Nodes.Add(Book.Title, Book.Title)
+                If b = False Then tvBookShelf.Nodes.Add(RemoveVolumeAndSubtitleLabel(Book.Author, False), RemoveVolumeAndSubtitleLabel(Book.Author, False)) : _
+                tvBookShelf.Nodes(RemoveVolumeAndSubtitleLabel(Book.Author, False)).Nodes.Add(Book.Title, Book.Title)
 SkipProcess:
             Next
         ElseIf OperationType = Enum_ElementOfBook.Publisher Then
             For Each Book As BookClass In Me.BookSet
                 If Book.Publisher = "" Then GoTo SkipProcess_2
                 Dim b As Boolean = False
-                For Each n As TreeNode In TreeViewFileName.Nodes
+                For Each n As TreeNode In tvBookShelf.Nodes
                     If Book.Publisher = n.Name Then
-                        TreeViewFileName.Nodes(Book.Publisher).Nodes.Add(Book.Title, Book.Title)
+                        tvBookShelf.Nodes(Book.Publisher).Nodes.Add(Book.Title, Book.Title)
                         b = True
                         Exit For
                     End If
                 Next
-                If b = False Then TreeViewFileName.Nodes.Add(Book.Publisher, Book.Publisher) : _
-                TreeViewFileName.Nodes(Book.Publisher).Nodes.Add(Book.Title, Book.Title)
+                If b = False Then tvBookShelf.Nodes.Add(Book.Publisher, Book.Publisher) : _
+                tvBookShelf.Nodes(Book.Publisher).Nodes.Add(Book.Title, Book.Title)
 SkipProcess_2:
             Next
         End If
         ' A series node whose only descendant is its single volume loses that child. One-volume
         ' titles then show as a leaf at level 1.
         If OperationType = Enum_ElementOfBook.Series Then
-            For Each nn As TreeNode In TreeViewFileName.Nodes
+            For Each nn As TreeNode In tvBookShelf.Nodes
                 For Each n As TreeNode In nn.Nodes
                     If n.GetNodeCount(True) = 1 And n.Level = 1 Then n.Nodes.RemoveAt(0)
                 Next
             Next
         End If
         ' Sort orders every level by node Text, whatever order BookSet had.
-        TreeViewFileName.Sort()
+        tvBookShelf.Sort()
     End Sub
     ''' <summary>CSVの１行をBookClassオブジェクトに変換します</summary>
     ''' <param name="CSVLine">変換するCSVの１行</param>

@@ -276,14 +276,14 @@ Public Class SettingsClass
     ''' </summary>
     Public Sub MakeBackup()
         '保存先
-        Dim strMyDocumentsDir As String = My.Computer.FileSystem.CurrentDirectory
+        Dim strCurrentDir As String = My.Computer.FileSystem.CurrentDirectory
         Const strHedder As String = "BookShelf_Backup_"
         Dim strFooter As String = ""
         Const strExtension As String = ".csv"
         Const pattarn As String = "BookShelf_Backup_*.csv"
 
         Dim files As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles( _
-    strMyDocumentsDir, _
+    strCurrentDir, _
     FileIO.SearchOption.SearchTopLevelOnly, pattarn)
 
         ' Sorted by creation time with the oldest first; each copy is given its own time below, as

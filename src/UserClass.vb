@@ -75,15 +75,15 @@ Public Class UserDatasClass
                 '1行をカンマで分割して配列に格納する
                 data = Split(strRow, ",", 2)
 
-                Dim shelf As New UserClass
+                Dim userdata As New UserClass
 
                 'IDの登録
-                shelf.UserID = data(0)
+                userdata.UserID = data(0)
                 '氏名の登録
-                shelf.UserName = data(1)
+                userdata.UserName = data(1)
 
                 'リストに追加
-                UserDatas.Add(shelf)
+                UserDatas.Add(userdata)
             End If
         End While
         strStreamReader.Close()
@@ -144,38 +144,38 @@ Public Class UserDatasClass
     ''' Appends rows without clearing the grid; column 0 takes the ID and column 1 the name, so the
     ''' grid needs at least two columns.
     ''' </summary>
-    Public Sub RegisterDGV(ByRef dgvFileName As DataGridView)
+    Public Sub RegisterDGV(ByRef dgvUserDatas As DataGridView)
 
         Dim row As DataGridViewRow
 
         For Each dataOne As UserClass In UserDatas
 
             row = New DataGridViewRow()
-            row.CreateCells(dgvFileName)
+            row.CreateCells(dgvUserDatas)
 
             row.Cells(0).Value = dataOne.UserID
             row.Cells(1).Value = dataOne.UserName
 
-            dgvFileName.Rows.Add(row)
+            dgvUserDatas.Rows.Add(row)
         Next
 
     End Sub
     'データグリッドビューの値をクラスに
-    Public Sub LoadDGV(ByVal dgvFileName As DataGridView)
+    Public Sub LoadDGV(ByVal dgvUserDatas As DataGridView)
 
         '読み込む内容を指定して記録
         UserDatas.Clear()
 
         ' Rows where either cell is Nothing are dropped, which also drops the grid's empty row for
         ' new entries.
-        For idx As Integer = 0 To dgvFileName.Rows.Count - 1 Step 1
+        For idx As Integer = 0 To dgvUserDatas.Rows.Count - 1 Step 1
 
-            If Not ((dgvFileName.Rows(idx).Cells(0).Value Is Nothing) Or _
-                (dgvFileName.Rows(idx).Cells(1).Value Is Nothing)) Then
+            If Not ((dgvUserDatas.Rows(idx).Cells(0).Value Is Nothing) Or _
+                (dgvUserDatas.Rows(idx).Cells(1).Value Is Nothing)) Then
                 Dim userdata As New UserClass
 
-                userdata.UserID = dgvFileName.Rows(idx).Cells(0).Value.ToString
-                userdata.UserName = dgvFileName.Rows(idx).Cells(1).Value.ToString
+                userdata.UserID = dgvUserDatas.Rows(idx).Cells(0).Value.ToString
+                userdata.UserName = dgvUserDatas.Rows(idx).Cells(1).Value.ToString
 
                 UserDatas.Add(userdata)
             End If
