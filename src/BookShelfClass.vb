@@ -283,7 +283,7 @@ SkipProcess_2:
             .CoverImageURL = CSVLine(ENUM_COLUMNINDEX.CoverImageURL)
             ' Depository is read back from the name that Depository.ToString writes. A name that
             ' is not in ENUM_Depository makes Enum.Parse throw and stops the load.
-            .Depository = [Enum].Parse(GetType(ENUM_Depository), CSVLine(ENUM_COLUMNINDEX.Depository).ToString)
+            .Depository = [Enum].Parse(GetType(ENUM_Depository), CSVLine(ENUM_COLUMNINDEX.Depository))
             .PossessionNumber = CSVLine(ENUM_COLUMNINDEX.PossessionNumber)
             .IsRented = CSVLine(ENUM_COLUMNINDEX.IsRented)
             .Category = CSVLine(ENUM_COLUMNINDEX.Category)

@@ -22,8 +22,8 @@ Module Module1
         '[ISBN-10]を[ISBN-13]に変換して返す
         Dim s_13 As String
 
-        s_13 = (str) '変換前の文字列
-        s_13 = "978" + s_13.ToString
+        s_13 = str '変換前の文字列
+        s_13 = "978" + s_13
         ' Dropping everything from index 12 removes the ISBN-10 check digit, which may be X, so
         ' only the nine body digits get the new check digit. The input must be the ten bare
         ' characters with no hyphens.

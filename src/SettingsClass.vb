@@ -141,7 +141,7 @@ Public Class SettingsClass
 
         'XMLファイルを読み込み
         Try
-            NewSetting = CType(xmlSer.Deserialize(fs), SettingsClass)
+            NewSetting = xmlSer.Deserialize(fs)
         Finally
             '閉じる
             fs.Close()

@@ -89,7 +89,7 @@ Public Class frmAddBooks
 
         ' The box is read at search time, so changing it after searching does not affect the
         ' stored record.
-        tempRequest.ProductDetails.Depository = DirectCast([Enum].Parse(GetType(ENUM_Depository), Me.cbbDepository.Text), ENUM_Depository)
+        tempRequest.ProductDetails.Depository = [Enum].Parse(GetType(ENUM_Depository), Me.cbbDepository.Text)
 
 
         If SystemConfig.IsConfirmAddBooks = True Then

@@ -157,7 +157,7 @@ Public Class frmDataGridViewEX
         End If
 
 
-        Dim dgv As frmDataGridViewEX = DirectCast(sender, frmDataGridViewEX)
+        Dim dgv As frmDataGridViewEX = sender
 
         ' This matches on HeaderText rather than Name, so renaming the header disables the link.
         If dgv.Columns.Item(e.ColumnIndex).HeaderText = "タイトル" Then
