@@ -1,5 +1,5 @@
 Imports System.Text
-Imports NTidy.Tidy
+Imports NTidy
 Imports System.Xml.Linq
 
 Public Class RakutenBooksSearchClass
